@@ -1,0 +1,4 @@
+Partial Class FrmMitglieder
+    Inherits System.Windows.Forms.Form
+
+End Class

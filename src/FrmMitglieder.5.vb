@@ -1,0 +1,6 @@
+Partial Class FrmMitglieder
+    Inherits System.Windows.Forms.Form
+
+    'Windows Form-Designer benötigt.
+
+End Class
