@@ -500,7 +500,7 @@ Public Class ClassAnzeige
                             ' A non-empty field 1 in punkteWert(6) for the day colours the weekday
                             ' header with DatumFerien. The text still uses the DatumWochentag font
                             ' and colour.
-                            If punkteWert(6).get_tag(Evtl, prg.monat, 1) <> "" Then
+                            If punkteWert(6).tag(Evtl, prg.monat, 1) <> "" Then
                                 prg.paintDienstplanRec(gr, box("DatumFerien").BoxFarbe, myrect, False)
                                 myrect.Height = 5
                             Else
@@ -597,7 +597,7 @@ Public Class ClassAnzeige
                             ' also hold together with get_MonatAktiv for the month. Rows that fail
                             ' are skipped, but the loop still moves on to the next employee or
                             ' month.
-                            If (Rechte(user, 15) = 1 Or Rechte(user, 19) = 1 Or Rechte(user, 11) = 1 And benutzer(user, 0) = uMa.name) And uMa.get_MonatAktiv(prg.monat) Then
+                            If (Rechte(user, 15) = 1 Or Rechte(user, 19) = 1 Or Rechte(user, 11) = 1 And benutzer(user, 0) = uMa.name) And uMa.MonatAktiv(prg.monat) Then
 
 
                                 mystrformat.Alignment = StringAlignment.Near
@@ -669,7 +669,7 @@ Public Class ClassAnzeige
 
                                     ' "geplant" in field 2 makes paintDienstplanRec draw the cell
                                     ' as planned.
-                                    If (uMa.get_tag(Evtl, prg.monat, 2) = "geplant") Then
+                                    If (uMa.tag(Evtl, prg.monat, 2) = "geplant") Then
                                         iplanung = True
                                     Else
                                         iplanung = False
@@ -680,7 +680,7 @@ Public Class ClassAnzeige
                                     ' vertical gradient. SetBlendTriangularShape(0.3) puts full
                                     ' red 30 % down from the top and white at both edges. The code
                                     ' text is then drawn in gray.
-                                    If uMa.get_tag(Evtl, prg.monat, 0) = "markiert" Then
+                                    If uMa.tag(Evtl, prg.monat, 0) = "markiert" Then
                                         ' Farbverlauf bepinseln
                                         Dim Farbverlauf As New LinearGradientBrush(myrect, Color.White, Color.Red, LinearGradientMode.Vertical)
 
@@ -689,14 +689,14 @@ Public Class ClassAnzeige
 
                                         gr.FillRectangle(Farbverlauf, myrect)
 
-                                        If uMa.get_tag(Evtl, prg.monat, 1) <> "" Then
+                                        If uMa.tag(Evtl, prg.monat, 1) <> "" Then
                                             ' A code is shown when right 23 is 0, when the row
                                             ' belongs to the user, or when the code starts with
                                             ' "S" (the Schicht and Sonstiges codes). Any other
                                             ' code, such as Urlaub or Krank, is masked as a gray
                                             ' "X".
-                                            If Rechte(user, 23) = 0 Or uMa.name = benutzer(user, 0) Or Left(uMa.get_tag(Evtl, prg.monat, 1), 1) = "S" Then
-                                                gr.DrawString(box(uMa.get_tag(Evtl, prg.monat, 1)).KurzBezeichnung, New Drawing.Font(box(uMa.get_tag(Evtl, prg.monat, 1)).Font.Name, box(uMa.get_tag(Evtl, prg.monat, 1)).Font.Size * zoom, box(uMa.get_tag(Evtl, prg.monat, 1)).Font.Style), New SolidBrush(Color.Gray), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                                            If Rechte(user, 23) = 0 Or uMa.name = benutzer(user, 0) Or Left(uMa.tag(Evtl, prg.monat, 1), 1) = "S" Then
+                                                gr.DrawString(box(uMa.tag(Evtl, prg.monat, 1)).KurzBezeichnung, New Drawing.Font(box(uMa.tag(Evtl, prg.monat, 1)).Font.Name, box(uMa.tag(Evtl, prg.monat, 1)).Font.Size * zoom, box(uMa.tag(Evtl, prg.monat, 1)).Font.Style), New SolidBrush(Color.Gray), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
                                             Else
                                                 gr.DrawString("X", New Drawing.Font(box("Urlaub").Font.Name, box("Urlaub").Font.Size * zoom, box("Urlaub").Font.Style), New SolidBrush(Color.Gray), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
@@ -705,18 +705,18 @@ Public Class ClassAnzeige
                                         End If
                                     Else
 
-                                        If uMa.get_tag(Evtl, prg.monat, 1) <> "" Then ' Task
+                                        If uMa.tag(Evtl, prg.monat, 1) <> "" Then ' Task
                                             ' Same visibility rule as for marked cells. Masked
                                             ' codes are painted in the Urlaub colour with "X" and
                                             ' set no legend flag, so the legend never lists a
                                             ' masked code.
-                                            If Rechte(user, 23) = 0 Or uMa.name = benutzer(user, 0) Or Left(uMa.get_tag(Evtl, prg.monat, 1), 1) = "S" Then
-                                                prg.paintDienstplanRec(gr, box(uMa.get_tag(Evtl, prg.monat, 1)).BoxFarbe, myrect, iplanung)
-                                                gr.DrawString(box(uMa.get_tag(Evtl, prg.monat, 1)).KurzBezeichnung, New Drawing.Font(box(uMa.get_tag(Evtl, prg.monat, 1)).Font.Name, box(uMa.get_tag(Evtl, prg.monat, 1)).Font.Size * zoom, box(uMa.get_tag(Evtl, prg.monat, 1)).Font.Style), New SolidBrush(box(uMa.get_tag(Evtl, prg.monat, 1)).FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                                            If Rechte(user, 23) = 0 Or uMa.name = benutzer(user, 0) Or Left(uMa.tag(Evtl, prg.monat, 1), 1) = "S" Then
+                                                prg.paintDienstplanRec(gr, box(uMa.tag(Evtl, prg.monat, 1)).BoxFarbe, myrect, iplanung)
+                                                gr.DrawString(box(uMa.tag(Evtl, prg.monat, 1)).KurzBezeichnung, New Drawing.Font(box(uMa.tag(Evtl, prg.monat, 1)).Font.Name, box(uMa.tag(Evtl, prg.monat, 1)).Font.Size * zoom, box(uMa.tag(Evtl, prg.monat, 1)).Font.Style), New SolidBrush(box(uMa.tag(Evtl, prg.monat, 1)).FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
                                                 ' Only unmasked, unmarked cells flag their code for
                                                 ' the legend. A code that appears only in marked
                                                 ' cells is therefore absent from the legend.
-                                                box(uMa.get_tag(Evtl, prg.monat, 1)).legende = True
+                                                box(uMa.tag(Evtl, prg.monat, 1)).legende = True
                                             Else
                                                 prg.paintDienstplanRec(gr, box("Urlaub").BoxFarbe, myrect, iplanung)
                                                 gr.DrawString("X", New Drawing.Font(box("Urlaub").Font.Name, box("Urlaub").Font.Size * zoom, box("Urlaub").Font.Style), New SolidBrush(box("Urlaub").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
@@ -729,27 +729,27 @@ Public Class ClassAnzeige
                                             ' Monday to Friday reuse the TerminSamstag colour. A
                                             ' working holiday or weekend falls through to the
                                             ' weekday colour.
-                                            If ifeiertag And uMa.get_Arbeitstage(8) = False Then
+                                            If ifeiertag And uMa.Arbeitstage(8) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminFeiertag").BoxFarbe, myrect, False)
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Sunday And uMa.get_Arbeitstage(7) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Sunday And uMa.Arbeitstage(7) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSonntag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Saturday And uMa.get_Arbeitstage(6) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Saturday And uMa.Arbeitstage(6) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Monday And uMa.get_Arbeitstage(1) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Monday And uMa.Arbeitstage(1) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Tuesday And uMa.get_Arbeitstage(2) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Tuesday And uMa.Arbeitstage(2) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Wednesday And uMa.get_Arbeitstage(3) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Wednesday And uMa.Arbeitstage(3) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Thursday And uMa.get_Arbeitstage(4) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Thursday And uMa.Arbeitstage(4) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Friday And uMa.get_Arbeitstage(5) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Friday And uMa.Arbeitstage(5) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
                                             Else
 
@@ -780,7 +780,7 @@ Public Class ClassAnzeige
                                     End If
 
                                     ' Notiz eintragen
-                                    If uMa.get_tag(Evtl, prg.monat, 3) <> "" Then
+                                    If uMa.tag(Evtl, prg.monat, 3) <> "" Then
                                         ' A note in field 3 is marked by a 2 mm dark blue triangle
                                         ' in the cell's top-right corner.
                                         ReDim dreieck(2)
@@ -886,7 +886,7 @@ Public Class ClassAnzeige
 
                             For i = 1 To DateTime.DaysInMonth(prg.jahr, prg.monat)
                                 For Each uMa As Class_Mitglieder In malist
-                                    If uMa.get_tag(i, prg.monat, 1) = strTask Then
+                                    If uMa.tag(i, prg.monat, 1) = strTask Then
                                         maxZeile = Math.Max(maxZeile, T)
 
                                     End If
@@ -938,7 +938,7 @@ Public Class ClassAnzeige
                                     ' more show the count instead. Example: three members on
                                     ' Schicht2 show "3".
                                     For Each uMa As Class_Mitglieder In malist
-                                        If uMa.get_tag(y, prg.monat, 1) = strTask Then
+                                        If uMa.tag(y, prg.monat, 1) = strTask Then
                                             If strText = "" Then
                                                 strText = uMa.NameKurz
                                                 aktWert = aktWert + 1
@@ -1104,9 +1104,9 @@ Public Class ClassAnzeige
                             ' has Abwesenheit set. An empty code counts as present.
                             For Each uMa As Class_Mitglieder In malist
                                 rh = rh + 1
-                                If uMa.get_tag(y, prg.monat, 1) = "" Then
+                                If uMa.tag(y, prg.monat, 1) = "" Then
 
-                                ElseIf box(uMa.get_tag(y, prg.monat, 1)).Abwesenheit Then
+                                ElseIf box(uMa.tag(y, prg.monat, 1)).Abwesenheit Then
                                     rs = rs + 1
                                 End If
                             Next
@@ -1180,19 +1180,19 @@ Public Class ClassAnzeige
                                 For Each uMa As Class_Mitglieder In malist
 
 
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht1" Then intWert(1) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht2" Then intWert(2) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht3" Then intWert(3) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht4" Then intWert(4) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht5" Then intWert(5) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht6" Then intWert(6) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht7" Then intWert(7) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht8" Then intWert(8) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht9" Then intWert(9) += 1
-                                    If uMa.get_tag(y, prg.monat, 1) = "Schicht10" Then intWert(10) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht1" Then intWert(1) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht2" Then intWert(2) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht3" Then intWert(3) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht4" Then intWert(4) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht5" Then intWert(5) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht6" Then intWert(6) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht7" Then intWert(7) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht8" Then intWert(8) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht9" Then intWert(9) += 1
+                                    If uMa.tag(y, prg.monat, 1) = "Schicht10" Then intWert(10) += 1
 
                                     For i = 1 To 40
-                                        If uMa.get_tag(y, prg.monat, 1) = "Sonstiges" & CStr(i) Then intWert(10 + i) += 1
+                                        If uMa.tag(y, prg.monat, 1) = "Sonstiges" & CStr(i) Then intWert(10 + i) += 1
                                     Next
                                 Next
 
@@ -1303,7 +1303,7 @@ Public Class ClassAnzeige
 
                             ' Marked cells use the reverse gradient of the employee grid: red at
                             ' the edges and white 30 % down from the top.
-                            If punkteWert(z).get_tag(y, prg.monat, 0) = "markiert" Then
+                            If punkteWert(z).tag(y, prg.monat, 0) = "markiert" Then
                                 ' Farbverlauf bepinseln
                                 Dim Farbverlauf As New LinearGradientBrush(myrect, Color.Red, Color.White, LinearGradientMode.Vertical)
 
@@ -1332,8 +1332,8 @@ Public Class ClassAnzeige
                             ' Field 1 must hold a number. CDbl throws on empty or non-numeric
                             ' text, and the Catch at the end reports the error and stops drawing.
                             ' A value of 0 is left blank.
-                            If Not (CDbl(punkteWert(z).get_tag(y, prg.monat, 1)) = 0) Then
-                                gr.DrawString(punkteWert(z).get_tag(y, prg.monat, 1), myfont2, Brushes.Black, myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            If Not (CDbl(punkteWert(z).tag(y, prg.monat, 1)) = 0) Then
+                                gr.DrawString(punkteWert(z).tag(y, prg.monat, 1), myfont2, Brushes.Black, myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
                             End If
 
@@ -1832,7 +1832,7 @@ Public Class ClassAnzeige
                             myrect.X = myrect.X + 6
 
                             ' Die einzelnen Zeiten schreiben
-                            If maSel.get_MonatAktiv(prg.monat) Then
+                            If maSel.MonatAktiv(prg.monat) Then
 
                                 For a = 1 To 18
 
@@ -1875,71 +1875,71 @@ Public Class ClassAnzeige
                                             ' A start time is shown when the start or the end is
                                             ' non-zero, so a shift beginning at 00:00 still shows
                                             ' "00:00" as long as it has an end.
-                                            If maSel.get_zeiten(i, prg.monat, 1).TotalMinutes > 0 Or maSel.get_zeiten(i, prg.monat, 2).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 1).TotalMinutes > 0 Or maSel.zeiten(i, prg.monat, 2).TotalMinutes > 0 Then
 
                                                 gr.DrawString(getZeitstring(i, 1), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                             End If
 
 
                                         Case 2
-                                            If maSel.get_zeiten(i, prg.monat, 2).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 2).TotalMinutes > 0 Then
 
                                                 gr.DrawString(getZeitstring(i, 2), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                             End If
 
                                         Case 3
-                                            If maSel.get_zeiten(i, prg.monat, 3).TotalMinutes > 0 Or maSel.get_zeiten(i, prg.monat, 4).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 3).TotalMinutes > 0 Or maSel.zeiten(i, prg.monat, 4).TotalMinutes > 0 Then
 
                                                 gr.DrawString(getZeitstring(i, 3), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                             End If
                                         Case 4
-                                            If maSel.get_zeiten(i, prg.monat, 4).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 4).TotalMinutes > 0 Then
 
                                                 gr.DrawString(getZeitstring(i, 4), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                             End If
                                         Case 5
-                                            If maSel.get_zeiten(i, prg.monat, 5).TotalMinutes > 0 Or maSel.get_zeiten(i, prg.monat, 6).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 5).TotalMinutes > 0 Or maSel.zeiten(i, prg.monat, 6).TotalMinutes > 0 Then
 
                                                 gr.DrawString(getZeitstring(i, 5), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                             End If
                                         Case 6
-                                            If maSel.get_zeiten(i, prg.monat, 6).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 6).TotalMinutes > 0 Then
 
                                                 gr.DrawString(getZeitstring(i, 6), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                             End If
                                         Case 7
-                                            If maSel.get_zeiten(i, prg.monat, 7).TotalMinutes > 0 Or maSel.get_zeiten(i, prg.monat, 8).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 7).TotalMinutes > 0 Or maSel.zeiten(i, prg.monat, 8).TotalMinutes > 0 Then
 
                                                 gr.DrawString(getZeitstring(i, 7), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                             End If
                                         Case 8
-                                            If maSel.get_zeiten(i, prg.monat, 8).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 8).TotalMinutes > 0 Then
 
                                                 gr.DrawString(getZeitstring(i, 8), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                             End If
 
                                         Case 9
-                                            If maSel.get_zeiten(i, prg.monat, 9).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 9).TotalMinutes > 0 Then
 
                                                 ' Columns 9, 10, 11, 13 and 14 add the day's value
                                                 ' to their totals, but only when it is shown.
-                                                gr.DrawString(sf.zeitToString(maSel.get_zeiten(i, prg.monat, 9).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
-                                                zaehlerAbzug = zaehlerAbzug.Add(maSel.get_zeiten(i, prg.monat, 9))
+                                                gr.DrawString(sf.zeitToString(maSel.zeiten(i, prg.monat, 9).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
+                                                zaehlerAbzug = zaehlerAbzug.Add(maSel.zeiten(i, prg.monat, 9))
                                             End If
                                         Case 10
-                                            If maSel.get_zeiten(i, prg.monat, 10).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 10).TotalMinutes > 0 Then
 
-                                                gr.DrawString(sf.zeitToString(maSel.get_zeiten(i, prg.monat, 10).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
-                                                zaehlerZuschlag = zaehlerZuschlag.Add(maSel.get_zeiten(i, prg.monat, 10))
+                                                gr.DrawString(sf.zeitToString(maSel.zeiten(i, prg.monat, 10).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
+                                                zaehlerZuschlag = zaehlerZuschlag.Add(maSel.zeiten(i, prg.monat, 10))
                                             End If
                                         Case 11
                                             ' This column is shown for any non-zero value,
                                             ' negatives included. The columns before it show only
                                             ' positive values.
-                                            If maSel.get_zeiten(i, prg.monat, 11).TotalMinutes <> 0 Then
+                                            If maSel.zeiten(i, prg.monat, 11).TotalMinutes <> 0 Then
 
-                                                gr.DrawString(sf.zeitToString(maSel.get_zeiten(i, prg.monat, 11).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
-                                                zaehlerZeitkonto = zaehlerZeitkonto.Add(maSel.get_zeiten(i, prg.monat, 11))
+                                                gr.DrawString(sf.zeitToString(maSel.zeiten(i, prg.monat, 11).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
+                                                zaehlerZeitkonto = zaehlerZeitkonto.Add(maSel.zeiten(i, prg.monat, 11))
                                             End If
 
                                         Case 12
@@ -1947,33 +1947,33 @@ Public Class ClassAnzeige
                                             ' Columns 12 and 15 are always printed, even when the
                                             ' value is zero. The totals row takes them from the
                                             ' last day of the month instead of summing them.
-                                            gr.DrawString(sf.zeitToString(maSel.get_zeiten(i, prg.monat, 12).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
+                                            gr.DrawString(sf.zeitToString(maSel.zeiten(i, prg.monat, 12).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                         Case 13
-                                            If maSel.get_zeiten(i, prg.monat, 13).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 13).TotalMinutes > 0 Then
 
                                                 ' The first five characters of TimeSpan.ToString
                                                 ' give "hh:mm". From one day on the text starts with
                                                 ' the day count. Example: 1.02:30:00 prints as
                                                 ' "1.02:".
-                                                gr.DrawString(Left(maSel.get_zeiten(i, prg.monat, 13).ToString, 5), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
-                                                zaehlerBearbeitung = zaehlerBearbeitung.Add(maSel.get_zeiten(i, prg.monat, 13))
+                                                gr.DrawString(Left(maSel.zeiten(i, prg.monat, 13).ToString, 5), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
+                                                zaehlerBearbeitung = zaehlerBearbeitung.Add(maSel.zeiten(i, prg.monat, 13))
 
                                             End If
                                         Case 14
-                                            If maSel.get_zeiten(i, prg.monat, 14).TotalMinutes > 0 Then
+                                            If maSel.zeiten(i, prg.monat, 14).TotalMinutes > 0 Then
 
-                                                gr.DrawString(Left(maSel.get_zeiten(i, prg.monat, 14).ToString, 5), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
-                                                zaehlerBemerkung = zaehlerBemerkung.Add(maSel.get_zeiten(i, prg.monat, 14))
+                                                gr.DrawString(Left(maSel.zeiten(i, prg.monat, 14).ToString, 5), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
+                                                zaehlerBemerkung = zaehlerBemerkung.Add(maSel.zeiten(i, prg.monat, 14))
 
                                             End If
                                         Case 15
 
-                                            gr.DrawString(sf.zeitToString(maSel.get_zeiten(i, prg.monat, 15).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
+                                            gr.DrawString(sf.zeitToString(maSel.zeiten(i, prg.monat, 15).TotalMinutes), myfontZ, Brushes.Black, myrect.X + myrect.Width, myrect.Y + myrect.Height / 2, mystrformat)
                                         Case 16
                                             Dim idruck As String = ""
-                                            If maSel.get_tag(i, prg.monat, 1) <> "" Then
+                                            If maSel.tag(i, prg.monat, 1) <> "" Then
 
-                                                idruck = box(maSel.get_tag(i, prg.monat, 1)).KurzBezeichnung
+                                                idruck = box(maSel.tag(i, prg.monat, 1)).KurzBezeichnung
 
 
                                                 mystrformat.Alignment = StringAlignment.Center
@@ -1984,11 +1984,11 @@ Public Class ClassAnzeige
 
                                                 ' Urlaub counts one day and UrlaubHalb half a day
                                                 ' toward the vacation total.
-                                                If maSel.get_tag(i, prg.monat, 1) = "Urlaub" Then
+                                                If maSel.tag(i, prg.monat, 1) = "Urlaub" Then
                                                     zaehlerUrlaub += 1
                                                 End If
 
-                                                If maSel.get_tag(i, prg.monat, 1) = "UrlaubHalb" Then
+                                                If maSel.tag(i, prg.monat, 1) = "UrlaubHalb" Then
                                                     zaehlerUrlaub += 0.5
                                                 End If
 
@@ -1999,13 +1999,13 @@ Public Class ClassAnzeige
                                             mystrformat.Alignment = StringAlignment.Center
                                             myrect.X = myrect.X + 1
                                             ' Printed as decimal hours, e.g. 7.5 for 7 h 30 min.
-                                            gr.DrawString(CStr(maSel.get_zeiten(i, prg.monat, 17).TotalHours), myfontZ, Brushes.Black, myrect.X + (myrect.Width) / 2, myrect.Y + (myrect.Height) / 2, mystrformat)
+                                            gr.DrawString(CStr(maSel.zeiten(i, prg.monat, 17).TotalHours), myfontZ, Brushes.Black, myrect.X + (myrect.Width) / 2, myrect.Y + (myrect.Height) / 2, mystrformat)
                                             myrect.X = myrect.X - 1
 
                                         Case 18
                                             mystrformat.Alignment = StringAlignment.Near
                                             myrect.X = myrect.X + 2
-                                            gr.DrawString(maSel.get_tag(i, prg.monat, 3), myfontZ, Brushes.Black, myrect.X, myrect.Y + (myrect.Height) / 2, mystrformat)
+                                            gr.DrawString(maSel.tag(i, prg.monat, 3), myfontZ, Brushes.Black, myrect.X, myrect.Y + (myrect.Height) / 2, mystrformat)
                                             myrect.X = myrect.X - 2
 
                                     End Select
@@ -2106,7 +2106,7 @@ Public Class ClassAnzeige
                                     gr.DrawString(sf.zeitToString(zaehlerZeitkonto.TotalMinutes), myfontZ, Brushes.Black, myrect.X + (myrect.Width), myrect.Y + (myrect.Height) / 2, mystrformat)
                                 Case 12
 
-                                    gr.DrawString(sf.zeitToString(maSel.get_zeiten(DateTime.DaysInMonth(prg.jahr, prg.monat), prg.monat, 12).TotalMinutes), myfontZ, Brushes.Black, myrect.X + (myrect.Width), myrect.Y + (myrect.Height) / 2, mystrformat)
+                                    gr.DrawString(sf.zeitToString(maSel.zeiten(DateTime.DaysInMonth(prg.jahr, prg.monat), prg.monat, 12).TotalMinutes), myfontZ, Brushes.Black, myrect.X + (myrect.Width), myrect.Y + (myrect.Height) / 2, mystrformat)
                                 Case 13
 
                                     gr.DrawString(sf.zeitToString(zaehlerBearbeitung.TotalMinutes), myfontZ, Brushes.Black, myrect.X + (myrect.Width), myrect.Y + (myrect.Height) / 2, mystrformat)
@@ -2116,7 +2116,7 @@ Public Class ClassAnzeige
 
                                 Case 15
 
-                                    gr.DrawString(sf.zeitToString(maSel.get_zeiten(DateTime.DaysInMonth(prg.jahr, prg.monat), prg.monat, 15).TotalMinutes), myfontZ, Brushes.Black, myrect.X + (myrect.Width), myrect.Y + (myrect.Height) / 2, mystrformat)
+                                    gr.DrawString(sf.zeitToString(maSel.zeiten(DateTime.DaysInMonth(prg.jahr, prg.monat), prg.monat, 15).TotalMinutes), myfontZ, Brushes.Black, myrect.X + (myrect.Width), myrect.Y + (myrect.Height) / 2, mystrformat)
 
                                 Case 17
 
@@ -2645,7 +2645,7 @@ Public Class ClassAnzeige
 
         ' Only the Hours and Minutes parts are used, so whole days are dropped. Example: 1 day 2 h
         ' 30 min gives "02:30". A negative span such as −2 h gives "-02:00".
-        Return maSel.get_zeiten(t, prg.monat, i).Hours.ToString("00") & ":" & maSel.get_zeiten(t, prg.monat, i).Minutes.ToString("00")
+        Return maSel.zeiten(t, prg.monat, i).Hours.ToString("00") & ":" & maSel.zeiten(t, prg.monat, i).Minutes.ToString("00")
 
     End Function
 

@@ -14,6 +14,10 @@ Public Class ClassProgramm
 
     End Enum
 
+    Public Enum MySicherheit
+        Pinnummer = 1
+    End Enum
+
     'Dienstplaneigenschaften
     Private i1 As Single, i2 As Single, i3 As Single, i4 As Single, i5 As Single
     Private i6 As Integer, i7 As Integer, i8 As Integer, i9 As Integer, i10 As Integer
@@ -463,7 +467,7 @@ Public Class ClassProgramm
         For teampunkt = 1 To 5
             For i = 1 To 31
                 For j = 1 To 12
-                    punkteWert(teampunkt).set_tag(i, j, 1, "0")
+                    punkteWert(teampunkt).tag(i, j, 1) = "0"
                 Next
             Next
         Next
@@ -665,13 +669,13 @@ Public Class ClassProgramm
                                     Do Until feiertagStart > feiertagEnde
                                         If feiertagStart.Month < prg.monatStart Then
                                             If feiertagStart.Year = prg.jahr + 1 Then
-                                                punkteWert(6).set_tag(feiertagStart.Day, feiertagStart.Month, 1, "Ferien")
+                                                punkteWert(6).tag(feiertagStart.Day, feiertagStart.Month, 1) = "Ferien"
                                                 i += 1
                                             End If
                                         Else
 
                                             If feiertagStart.Year = prg.jahr Then
-                                                punkteWert(6).set_tag(feiertagStart.Day, feiertagStart.Month, 1, "Ferien")
+                                                punkteWert(6).tag(feiertagStart.Day, feiertagStart.Month, 1) = "Ferien"
                                                 i += 1
                                             End If
 

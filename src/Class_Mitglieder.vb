@@ -158,7 +158,7 @@ Public Class Class_Mitglieder
     ''' <param name="tt">1-31 Tage</param>
     ''' <param name="mm">1-12 Monate</param>
     ''' <param name="f3">1 Kommentarfeld, 2 Schicht (M,F), 3 unupgewiesene Schichten</param>
-    Public Property tag(ByVal tt As Integer, ByVal mm As Integer, ByVal f3 As Integer) As String
+    Public Property tag(ByVal tt As Integer, ByVal mm As Integer, Optional ByVal f3 As Integer = 1) As String
         Get
             ' berechneZeiten and the statistics read the day category from index 1. The text must
             ' match words such as "Urlaub", "Krank", "Gleittag" or "Schicht1" to be counted.

@@ -69,10 +69,10 @@ Public Class FormAutomatik
                         ' stays aligned.
                         If (Rechte(user, 21) = 1 Or Rechte(user, 17) = 1 Or (Rechte(user, 13) = 1 And pair.name = benutzer(user, 0))) AndAlso (pair.tag(z, ii, 1) = "" Or Me.CheckBoxÜberschreiben.Checked = True) Then
 
-                            If automatik(Me.ComboBoxAutomatik.SelectedIndex + 1).schicht(indexAutomatik) = "Kein Eintrag" Then
+                            If automatik(Me.ComboBoxAutomatik.SelectedIndex + 1)(indexAutomatik) = "Kein Eintrag" Then
                                 pair.tag(z, ii, 1) = ""
                             Else
-                                pair.tag(z, ii, 1) = automatik(Me.ComboBoxAutomatik.SelectedIndex + 1).schicht(indexAutomatik)
+                                pair.tag(z, ii, 1) = automatik(Me.ComboBoxAutomatik.SelectedIndex + 1)(indexAutomatik)
                             End If
 
 

@@ -37,7 +37,7 @@ Public Class FrmDruck
         For monate = 1 To 12
             For tage = 1 To 31
                 For Each maverw As Class_Mitglieder In ma.Values
-                    maverw.tag(tage, monate) = ""
+                    maverw.tag(tage, monate, 0) = ""
                 Next
             Next
         Next
@@ -343,7 +343,7 @@ Public Class FrmDruck
         For monate = 1 To 12
             For tage = 1 To 31
                 For Each maverw As Class_Mitglieder In ma.Values
-                    maverw.tag(tage, monate) = ""
+                    maverw.tag(tage, monate, 0) = ""
                 Next
             Next
         Next

@@ -32,7 +32,7 @@ Partial Public Class FrmMain
                         For tag = 1 To 31
                             For nr = 1 To 5
 
-                                If punkteWert(nr).get_tag(tag, monat, 0) = "markiert" Then
+                                If punkteWert(nr).tag(tag, monat, 0) = "markiert" Then
                                     monatvis = True
                                 End If
                             Next
@@ -45,11 +45,11 @@ Partial Public Class FrmMain
                     End If
                 Else
                     Select Case prg.Anzeige
-                        Case ClassProgramm.MyAnzeige.Jahresuebersicht
+                        Case ClassProgramm.MyAnzeige.Dienstplan
                             For monat = 1 To 12
                                 For tag = 1 To 31
                                     For Each m In ma.Values
-                                        If m.get_tag(tag, monat, 0) = "markiert" Then
+                                        If m.tag(tag, monat, 0) = "markiert" Then
                                             monatvis = True
                                         End If
                                     Next
@@ -78,8 +78,8 @@ Partial Public Class FrmMain
                                     merke = CInt(prg.monatStart - 1 + y_terminlaenge)
                                     If merke > 12 Then merke = merke - 12
 
-                                    If Not maSel.get_tag(CInt(x_terminlaenge), merke, 3) = "" Then
-                                        TextBoxBemerkung.Text = maSel.get_tag(CInt(x_terminlaenge), merke, 3)
+                                    If Not maSel.tag(CInt(x_terminlaenge), merke, 3) = "" Then
+                                        TextBoxBemerkung.Text = maSel.tag(CInt(x_terminlaenge), merke, 3)
                                         ' AutoScrollPosition is negative while scrolled, so adding
                                         ' it turns picture coordinates into panel coordinates. The
                                         ' box sits 3 px right of and above the cursor.
@@ -96,8 +96,8 @@ Partial Public Class FrmMain
                                 Else
                                     ' Otherwise rows are the members in malist (zero-based, hence
                                     ' y - 1) and columns are days of prg.monat.
-                                    If Not malist(CInt(y_terminlaenge - 1)).get_tag(CInt(x_terminlaenge), prg.monat, 3) = "" Then
-                                        TextBoxBemerkung.Text = malist(CInt(y_terminlaenge - 1)).get_tag(CInt(x_terminlaenge), prg.monat, 3)
+                                    If Not malist(CInt(y_terminlaenge - 1)).tag(CInt(x_terminlaenge), prg.monat, 3) = "" Then
+                                        TextBoxBemerkung.Text = malist(CInt(y_terminlaenge - 1)).tag(CInt(x_terminlaenge), prg.monat, 3)
                                         TextBoxBemerkung.Left = e.X + 3 + Panel1.AutoScrollPosition.X
                                         If e.X + Panel1.AutoScrollPosition.X > Panel1.Width - TextBoxBemerkung.Width Then
                                             TextBoxBemerkung.Left = TextBoxBemerkung.Left - 6 - TextBoxBemerkung.Width
@@ -127,7 +127,7 @@ Partial Public Class FrmMain
 
                         ' The dialog opens only for an active month; prg.tag is updated either
                         ' way.
-                        If maSel.get_MonatAktiv(prg.monat) Then zeiten.ShowDialog()
+                        If maSel.MonatAktiv(prg.monat) Then zeiten.ShowDialog()
                     End If
                 ElseIf prg.Anzeige <> ClassProgramm.MyAnzeige.Schichtplan Then
                     ' The comparisons are strict, so a click exactly on the grid's outer border
@@ -156,7 +156,7 @@ Partial Public Class FrmMain
                         Do
 
                             monat += 1
-                            If maSel.get_MonatAktiv(merke) = False Then
+                            If maSel.MonatAktiv(merke) = False Then
                                 monatcount += 1
                             ElseIf monat >= y_terminlaenge Then
                                 Exit Do
@@ -176,11 +176,11 @@ Partial Public Class FrmMain
                                 ' The first clicked cell decides the drag mode: a marked cell
                                 ' starts unmarking (2), an unmarked one starts marking (1). Cells
                                 ' where Mtag is False can be unmarked but never marked.
-                                If punkteWert(CInt(y_terminlaenge)).get_tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert" Then
-                                    punkteWert(CInt(y_terminlaenge)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "")
+                                If punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert" Then
+                                    punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = ""
                                     mousestatus = 2
                                 ElseIf Mtag(CInt(x_terminlaenge)) = True Then
-                                    punkteWert(CInt(y_terminlaenge)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "markiert")
+                                    punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert"
                                     mousestatus = 1
                                 End If
                             End If
@@ -189,20 +189,20 @@ Partial Public Class FrmMain
                                 ' Columns past the month's length, such as 31 in a 30-day month,
                                 ' are ignored.
                                 If x_terminlaenge <= Date.DaysInMonth(prg.jahr, monatcount) Then
-                                    If maSel.get_tag(CInt(x_terminlaenge), monatcount, 0) = "markiert" Then
-                                        maSel.set_tag(CInt(x_terminlaenge), monatcount, 0, "")
+                                    If maSel.tag(CInt(x_terminlaenge), monatcount, 0) = "markiert" Then
+                                        maSel.tag(CInt(x_terminlaenge), monatcount, 0) = ""
                                         mousestatus = 2
                                     ElseIf Mtag(CInt(x_terminlaenge)) = True Then
-                                        maSel.set_tag(CInt(x_terminlaenge), monatcount, 0, "markiert")
+                                        maSel.tag(CInt(x_terminlaenge), monatcount, 0) = "markiert"
                                         mousestatus = 1
                                     End If
                                 End If
                             Else
-                                If malist(CInt(y_terminlaenge - 1)).get_tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert" Then
-                                    malist(CInt(y_terminlaenge - 1)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "")
+                                If malist(CInt(y_terminlaenge - 1)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert" Then
+                                    malist(CInt(y_terminlaenge - 1)).tag(CInt(x_terminlaenge), prg.monat, 0) = ""
                                     mousestatus = 2
                                 ElseIf Mtag(CInt(x_terminlaenge)) = True Then
-                                    malist(CInt(y_terminlaenge - 1)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "markiert")
+                                    malist(CInt(y_terminlaenge - 1)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert"
                                     mousestatus = 1
                                 End If
                             End If
@@ -253,7 +253,7 @@ Partial Public Class FrmMain
             Do
 
                 monat += 1
-                If maSel.get_MonatAktiv(merke) = False Then
+                If maSel.MonatAktiv(merke) = False Then
                     monatcount += 1
                 ElseIf monat >= y_terminlaenge Then
                     Exit Do
@@ -267,25 +267,25 @@ Partial Public Class FrmMain
 
             If mousestatus = 2 Then
                 If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                    punkteWert(CInt(y_terminlaenge)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "")
+                    punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = ""
                 Else
                     If My.Settings.AnzeigeMitarbeiter Then
-                        maSel.set_tag(CInt(x_terminlaenge), monatcount, 0, "")
+                        maSel.tag(CInt(x_terminlaenge), monatcount, 0) = ""
                     Else
-                        mitglied.Item((mitgliedSort(CInt(y_terminlaenge)))).set_tag(CInt(x_terminlaenge), prg.monat, 0, "")
+                        malist(CInt(y_terminlaenge - 1)).tag(CInt(x_terminlaenge), prg.monat, 0) = ""
                     End If
                 End If
             ElseIf mousestatus = 1 And Mtag(CInt(x_terminlaenge)) = True Then
                 If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                    punkteWert(CInt(y_terminlaenge)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "markiert")
+                    punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert"
                 Else
                     If My.Settings.AnzeigeMitarbeiter Then
                         ' Same month-length check as on mouse-down.
                         If x_terminlaenge <= Date.DaysInMonth(prg.jahr, monatcount) Then
-                            maSel.set_tag(CInt(x_terminlaenge), monatcount, 0, "markiert")
+                            maSel.tag(CInt(x_terminlaenge), monatcount, 0) = "markiert"
                         End If
                     Else
-                        malist(CInt(y_terminlaenge - 1)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "markiert")
+                        malist(CInt(y_terminlaenge - 1)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert"
                     End If
                 End If
             End If
@@ -299,22 +299,22 @@ Partial Public Class FrmMain
                     x_merke += 1
                     If mousestatus = 2 Then
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                            punkteWert(CInt(y_terminlaenge)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "")
+                            punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = ""
                         Else
                             If My.Settings.AnzeigeMitarbeiter Then
-                                maSel.set_tag(x_merke, monatcount, 0, "")
+                                maSel.tag(x_merke, monatcount, 0) = ""
                             Else
-                                malist(CInt(y_terminlaenge - 1)).set_tag(x_merke, prg.monat, 0, "")
+                                malist(CInt(y_terminlaenge - 1)).tag(x_merke, prg.monat, 0) = ""
                             End If
                         End If
                     ElseIf mousestatus = 1 And Mtag(x_merke) = True Then
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                            punkteWert(CInt(y_terminlaenge)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "markiert")
+                            punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert"
                         Else
                             If My.Settings.AnzeigeMitarbeiter Then
-                                maSel.set_tag(x_merke, monatcount, 0, "markiert")
+                                maSel.tag(x_merke, monatcount, 0) = "markiert"
                             Else
-                                malist(CInt(y_terminlaenge - 1)).set_tag(x_merke, prg.monat, 0, "markiert")
+                                malist(CInt(y_terminlaenge - 1)).tag(x_merke, prg.monat, 0) = "markiert"
                             End If
                         End If
                     End If
@@ -324,22 +324,22 @@ Partial Public Class FrmMain
 
                     If mousestatus = 2 Then
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                            punkteWert(CInt(y_terminlaenge)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "")
+                            punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = ""
                         Else
                             If My.Settings.AnzeigeMitarbeiter Then
-                                maSel.set_tag(x_merke, monatcount, 0, "")
+                                maSel.tag(x_merke, monatcount, 0) = ""
                             Else
-                                malist(CInt(y_terminlaenge - 1)).set_tag(x_merke, prg.monat, 0, "")
+                                malist(CInt(y_terminlaenge - 1)).tag(x_merke, prg.monat, 0) = ""
                             End If
                         End If
                     ElseIf mousestatus = 1 And Mtag(x_merke) = True Then
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                            punkteWert(CInt(y_terminlaenge)).set_tag(CInt(x_terminlaenge), prg.monat, 0, "markiert")
+                            punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert"
                         Else
                             If My.Settings.AnzeigeMitarbeiter Then
-                                maSel.set_tag(x_merke, monatcount, 0, "markiert")
+                                maSel.tag(x_merke, monatcount, 0) = "markiert"
                             Else
-                                malist(CInt(y_terminlaenge - 1)).set_tag(x_merke, prg.monat, 0, "markiert")
+                                malist(CInt(y_terminlaenge - 1)).tag(x_merke, prg.monat, 0) = "markiert"
                             End If
                         End If
                     End If
@@ -361,18 +361,18 @@ Partial Public Class FrmMain
                 For monat = 1 To 12
                     For tag = 1 To 31
                         For nr = 1 To 5
-                            If punkteWert(nr).get_tag(tag, monat, 0) = "markiert" Then Debug.Print("")
+                            If punkteWert(nr).tag(tag, monat, 0) = "markiert" Then Debug.Print("")
                         Next
                     Next
                 Next
 
             Else
                 Select Case prg.Anzeige
-                    Case ClassProgramm.MyAnzeige.Jahresuebersicht
+                    Case ClassProgramm.MyAnzeige.Dienstplan
                         For monat = 1 To 12
                             For tag = 1 To 31
                                 For Each m In malist
-                                    If m.get_tag(tag, monat, 0) = "markiert" Then Debug.Print("")
+                                    If m.tag(tag, monat, 0) = "markiert" Then Debug.Print("")
                                 Next
                             Next
                         Next
@@ -477,7 +477,7 @@ Partial Public Class FrmMain
         For monat = 1 To 12
             For tag = 1 To 31
                 For Each m In ma.Values
-                    m.set_tag(tag, monat, 0, "")
+                    m.tag(tag, monat, 0) = ""
                 Next
             Next
         Next
@@ -493,7 +493,7 @@ Partial Public Class FrmMain
         For monat = 1 To 12
             For tag = 1 To 31
                 For Each m In ma.Values
-                    m.set_tag(tag, monat, 0, "")
+                    m.tag(tag, monat, 0) = ""
                 Next
             Next
         Next
@@ -523,8 +523,8 @@ Partial Public Class FrmMain
             For monat = 1 To 12
                 For tag = 1 To 31
                     For Each m In ma.Values
-                        If m.get_tag(tag, monat, 0) = "markiert" Then
-                            bemerkung = m.get_tag(tag, monat, 3)
+                        If m.tag(tag, monat, 0) = "markiert" Then
+                            bemerkung = m.tag(tag, monat, 3)
                             Exit For
                         End If
                     Next
@@ -539,7 +539,7 @@ Partial Public Class FrmMain
         For monat = 1 To 12
             For tag = 1 To 31
                 For Each m In ma.Values
-                    If m.get_tag(tag, monat, 0) = "markiert" Then
+                    If m.tag(tag, monat, 0) = "markiert" Then
 
                         If termin = "Bemerkung" Then
                             ' VB's And binds tighter than Or, so this reads: right 20 for any
@@ -548,14 +548,14 @@ Partial Public Class FrmMain
                             ' GetMitarbeiterInTeam runs even when right 20 already grants access.
                             If Rechte(user, 20) = 1 Or Rechte(user, 16) = 1 And ClassTeam.GetMitarbeiterInTeam(benutzer(user, 0), teamSel.name) _
                             Or Rechte(user, 12) = 1 And m.name = benutzer(user, 0) Then
-                                m.set_tag(tag, monat, 3, bemerkung)
+                                m.tag(tag, monat, 3) = bemerkung
                             End If
                         ElseIf termin = "genehmigt" Then
                             ' Approval uses the same rights as remarks and sets only the status
                             ' field.
                             If Rechte(user, 20) = 1 Or Rechte(user, 16) = 1 And ClassTeam.GetMitarbeiterInTeam(benutzer(user, 0), teamSel.name) _
                                   Or Rechte(user, 12) = 1 And m.name = benutzer(user, 0) Then
-                                m.set_tag(tag, monat, 2, "genehmigt")
+                                m.tag(tag, monat, 2) = "genehmigt"
                             End If
                         ElseIf Rechte(user, 21) = 1 Or Rechte(user, 17) = 1 And ClassTeam.GetMitarbeiterInTeam(benutzer(user, 0), teamSel.name) _
                             Or Rechte(user, 13) = 1 And m.name = benutzer(user, 0) Then
@@ -563,25 +563,25 @@ Partial Public Class FrmMain
                             ' 21/17/13 the status is "geplant" only when planning mode is on and
                             ' the entry is not empty, otherwise "eingetragen", so clearing an
                             ' entry never leaves it marked as planned.
-                            m.set_tag(tag, monat, 1, termin)
+                            m.tag(tag, monat, 1) = termin
                             If My.Settings.Planen And termin <> "" Then
-                                m.set_tag(tag, monat, 2, "geplant")
+                                m.tag(tag, monat, 2) = "geplant"
                             Else
-                                m.set_tag(tag, monat, 2, "eingetragen")
+                                m.tag(tag, monat, 2) = "eingetragen"
 
                             End If
                         ElseIf Rechte(user, 22) = 1 Or Rechte(user, 18) = 1 And ClassTeam.GetMitarbeiterInTeam(benutzer(user, 0), teamSel.name) _
                             Or Rechte(user, 14) = 1 And m.name = benutzer(user, 0) Then
                             ' Rights 22/18/14 can only write planned entries; the status is always
                             ' "geplant".
-                            m.set_tag(tag, monat, 1, termin)
-                            m.set_tag(tag, monat, 2, "geplant")
+                            m.tag(tag, monat, 1) = termin
+                            m.tag(tag, monat, 2) = "geplant"
                         End If
 
                     End If
                     ' The mark is cleared on every cell, whether or not the user had the right to
                     ' change it, so a refused cell just loses its selection.
-                    m.set_tag(tag, monat, 0, "")
+                    m.tag(tag, monat, 0) = ""
                 Next
 
             Next
@@ -598,10 +598,10 @@ Partial Public Class FrmMain
         For monat = 1 To 12
             For tag = 1 To 31
                 For m = 1 To 5
-                    If punkteWert(m).get_tag(tag, monat, 0) = "markiert" Then
-                        punkteWert(m).set_tag(tag, monat, 1, termin)
+                    If punkteWert(m).tag(tag, monat, 0) = "markiert" Then
+                        punkteWert(m).tag(tag, monat, 1) = termin
                     End If
-                    punkteWert(m).set_tag(tag, monat, 0, "")
+                    punkteWert(m).tag(tag, monat, 0) = ""
                 Next
             Next
         Next

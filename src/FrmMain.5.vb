@@ -24,7 +24,7 @@ Partial Public Class FrmMain
         For monat As Integer = 1 To 12
             For tag As Integer = 1 To 31
                 For zeilen As Integer = 1 To 5
-                    punkteWert(zeilen).set_tag(tag, monat, 0, "")
+                    punkteWert(zeilen).tag(tag, monat, 0) = ""
                 Next
             Next
         Next
@@ -806,9 +806,12 @@ Partial Public Class FrmMain
     Private Sub ToolStripMenuItemSicherheit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemSicherheit.Click
         ' sicherheit anmelden
         If prg.sicherheitsStufe = ClassProgramm.MySicherheit.Pinnummer Then
+            Dim userVorher As Integer = user
             FrmAnmeldung.ShowDialog()
             If user >= 0 Then
                 FrmSicherheit.ShowDialog()
+            Else
+                user = userVorher
             End If
         Else
             FrmSicherheit.ShowDialog()

@@ -175,7 +175,7 @@ Partial Public Class FrmMain
         ' Reacts only to changes the user makes. Selections set in code while the list lacks
         ' focus, such as those below, do not trigger the handler again.
         If ListBoxMitarbeiter.Focused Then
-            prg.setTeamMitarbeiterButtons()
+            prg.setTeamMitarbeiterButtons(True)
             My.Settings.DienstplanTeamGewählt = RadioButtonTeam.Checked
         End If
     End Sub
@@ -204,7 +204,7 @@ Partial Public Class FrmMain
             ' The index is copied as is, so this list must hold the staff in the same order as
             ' ListBoxMitarbeiter.
             ListBoxMitarbeiter.SelectedIndex = ListBoxMitarbeiterZeitkonten.SelectedIndex
-            prg.setTeamMitarbeiterButtons()
+            prg.setTeamMitarbeiterButtons(True)
         End If
     End Sub
 
@@ -212,7 +212,7 @@ Partial Public Class FrmMain
         If ListBoxStatistikMitarbeiter.Focused Then
             ' Same index copy; the statistics list must share ListBoxMitarbeiter's order.
             ListBoxMitarbeiter.SelectedIndex = ListBoxStatistikMitarbeiter.SelectedIndex
-            prg.setTeamMitarbeiterButtons()
+            prg.setTeamMitarbeiterButtons(True)
         End If
     End Sub
 
@@ -237,7 +237,7 @@ Partial Public Class FrmMain
 
     Private Sub RadioButtonStatistikMitarbeiter_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonStatistikMitarbeiter.CheckedChanged
         If RadioButtonStatistikMitarbeiter.Focused Then
-            prg.setTeamMitarbeiterButtons()
+            prg.setTeamMitarbeiterButtons(True)
         End If
     End Sub
 
@@ -508,7 +508,7 @@ Partial Public Class FrmMain
                 sw.WriteLine(str)
                 sw.Close()
             Catch ex As Exception
-                sf.MSG("Fehler beim Export", ex.Message, ClassObleTor.MyMessageBox.Ok)
+                sf.MSG("Fehler beim Export", ex.Message, ClassSFTool.MyMessageBox.Ok)
             End Try
         End If
     End Sub
@@ -521,7 +521,7 @@ Partial Public Class FrmMain
 
     Private Sub VorjahresdatenÜbernehmenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VorjahresdatenÜbernehmenToolStripMenuItem.Click
         ' This explanation is shown before the file dialog, even if the user then cancels.
-        sf.MSG("Datenübernahme", "Wählen Sie die *.sfdpl vom Vorjahr aus. Damit werden Resturlaub, Restzeiten, Restüberzeiten und die Punkte der einzelnen Mitarbeiter von der ausgewählten Datei übernommen. Für ein neues Jahr müssen Sie aber zuerst mit Neu eine neue Datei anlegen.", ClassObleTor.MyMessageBox.Ok)
+        sf.MSG("Datenübernahme", "Wählen Sie die *.sfdpl vom Vorjahr aus. Damit werden Resturlaub, Restzeiten, Restüberzeiten und die Punkte der einzelnen Mitarbeiter von der ausgewählten Datei übernommen. Für ein neues Jahr müssen Sie aber zuerst mit Neu eine neue Datei anlegen.", ClassSFTool.MyMessageBox.Ok)
         OpenFileDialog1.InitialDirectory = My.Settings.Verzeichnis
         ' Older .dpl files can also be chosen as the source.
         OpenFileDialog1.Filter = "DravaVik|*.sfdpl;*.dpl|DravaVik V 1 -2 (*.dpl)|*.dpl"

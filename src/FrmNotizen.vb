@@ -14,7 +14,7 @@ Public Class FrmNotizen
     Private Sub ButtonOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOk.Click
         notiz = TextBoxNotiz.Text
         If Len(notiz) > 28000 Then
-            notiz = Right(notiz, 28000)
+            notiz = Microsoft.VisualBasic.Right(notiz, 28000)
         End If
         Me.Close()
         ' With no control box, Ok is the only close button, so notizen_an is reset here.

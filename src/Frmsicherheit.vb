@@ -1,4 +1,4 @@
-Imports ClassSFTool
+Imports DravaVik.ClassSFTool
 
 
 Public Class FrmSicherheit

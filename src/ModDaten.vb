@@ -520,7 +520,7 @@ Module ModDaten
                         For index = 1 To 6
                             For index2 = 1 To 31
                                 For index3 = 1 To 12
-                                    punkteWert(index).set_tag(index2, index3, 1, gbtr.ReadString)
+                                    punkteWert(index).tag(index2, index3, 1) = gbtr.ReadString
                                 Next
                             Next
                         Next
@@ -528,7 +528,7 @@ Module ModDaten
                         For index = 1 To 5
                             For index2 = 1 To 31
                                 For index3 = 1 To 12
-                                    punkteWert(index).set_tag(index2, index3, 1, gbtr.ReadString)
+                                    punkteWert(index).tag(index2, index3, 1) = gbtr.ReadString
                                 Next
                             Next
                         Next

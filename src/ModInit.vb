@@ -296,7 +296,7 @@ Module ModInit
         ' numbers such as 30 for month 2.
         For m = 1 To 12
             For t = 1 To 31
-                punkteWert(6).set_tag(t, m, 1, "")
+                punkteWert(6).tag(t, m, 1) = ""
             Next
         Next
 
