@@ -31,7 +31,7 @@ Public Class FrmDruck
 
     End Sub
     Private Sub ButtonDrucken_Click(sender As Object, e As EventArgs) Handles ButtonDrucken.Click
-        ' Blanks every member's day entries, 12 months by 31 days, before any page is drawn.
+        ' Clears every member's selection marks (field 0), 12 months by 31 days, before any page is drawn.
         ' Preview does the same.
         drucken = True
         For monate = 1 To 12
