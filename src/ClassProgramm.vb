@@ -490,6 +490,8 @@ Public Class ClassProgramm
 
 
     Sub freischalten()
+        FrmMain.ToolStripMenuItemBestellen.Visible = False
+        FrmMain.ToolStripButtonBestellen.Visible = False
     End Sub
 
     Function IsFeiertag(ByVal jahr As Integer, ByVal monat As Integer, ByVal tag As Integer) As Boolean

@@ -453,7 +453,7 @@ Public Class Class_Mitglieder
 
                 ' Skipped months keep their slot values from earlier runs and add nothing to the
                 ' running balances.
-                If ModInit.maSel.MonatAktiv(x) Then
+                If .MonatAktiv(x) Then
                     For tag As Integer = 1 To 31
                         If .tag(tag, x, 1) = "Urlaub" Then
                             monatvon -= 1
@@ -712,8 +712,9 @@ Public Class Class_Mitglieder
                 Dim zahl As Integer
                 ' Rows 1 to 12 are calendar months, row 13 sums the year and row 0 holds group
                 ' entitlement values. Columns in this overload: 1 leave days, 2 sick, 3 trip, 4
-                ' training, 5 overtime days, 6 flexi days, 7 time-account minutes, 8 overtime
-                ' minutes, 9 day points, 10–19 Schicht1–10, 20–69 Sonstiges1–50.
+                ' training, 5 overtime days, 6 flexi days, 7–16 Schicht1–10, 17–25 Sonstiges1–9, 26
+                ' Sonstiges10 and higher, 27 time-account minutes, 28 overtime minutes, 29 day
+                ' points: the layout of the single-employee overload, which paintStatistik reads.
                 For Each p In ModInit.malist
                     With p
                         .berechneZeiten(p)
@@ -730,9 +731,9 @@ Public Class Class_Mitglieder
                                             ' Val reads the leading number of the point text that
                                             ' punkteWert gives for the employee's punktebewertung.
                                             ' Text that does not start with a number counts as 0.
-                                            statistik(monat, 9) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
-                                            statistik(13, 9) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
-                                            zahl = statistik(monat, 9)
+                                            statistik(monat, 29) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
+                                            statistik(13, 29) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
+                                            zahl = statistik(monat, 29)
                                             ' statistik(0, 0) is the group's remaining leave. Each
                                             ' leave day is taken off here, and each employee's
                                             ' entitlement is added after the loops: 30 + 2 days
@@ -745,8 +746,8 @@ Public Class Class_Mitglieder
 
                                             statistik(13, 1) += 0.5
                                             statistik(monat, 1) += 0.5
-                                            statistik(monat, 9) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
-                                            statistik(13, 9) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
+                                            statistik(monat, 29) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
+                                            statistik(13, 29) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
                                             statistik(0, 0) -= 0.5
 
                                         Case "Krank"
@@ -764,271 +765,271 @@ Public Class Class_Mitglieder
                                         Case "Überzeit"
                                             statistik(13, 5) += 1
                                             statistik(monat, 5) += 1
-                                            statistik(monat, 9) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
-                                            statistik(13, 9) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
+                                            statistik(monat, 29) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
+                                            statistik(13, 29) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
 
 
                                         Case "Gleittag"
                                             statistik(13, 6) += 1
                                             statistik(monat, 6) += 1
-                                            statistik(monat, 9) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
-                                            statistik(13, 9) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
+                                            statistik(monat, 29) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
+                                            statistik(13, 29) += Val(punkteWert(p.punktebewertung).tag(tag, monat, 1))
 
                                         Case "Schicht1"
-                                            statistik(13, 10) += 1
-                                            statistik(monat, 10) += 1
+                                            statistik(13, 7) += 1
+                                            statistik(monat, 7) += 1
 
                                         Case "Schicht2"
-                                            statistik(13, 11) += 1
-                                            statistik(monat, 11) += 1
+                                            statistik(13, 8) += 1
+                                            statistik(monat, 8) += 1
 
                                         Case "Schicht3"
-                                            statistik(13, 12) += 1
-                                            statistik(monat, 12) += 1
+                                            statistik(13, 9) += 1
+                                            statistik(monat, 9) += 1
 
 
                                         Case "Schicht4"
+                                            statistik(13, 10) += 1
+                                            statistik(monat, 10) += 1
+
+                                        Case "Schicht5"
+                                            statistik(13, 11) += 1
+                                            statistik(monat, 11) += 1
+
+                                        Case "Schicht6"
+                                            statistik(13, 12) += 1
+                                            statistik(monat, 12) += 1
+
+                                        Case "Schicht7"
                                             statistik(13, 13) += 1
                                             statistik(monat, 13) += 1
 
-                                        Case "Schicht5"
+                                        Case "Schicht8"
                                             statistik(13, 14) += 1
                                             statistik(monat, 14) += 1
 
-                                        Case "Schicht6"
+
+                                        Case "Schicht9"
                                             statistik(13, 15) += 1
                                             statistik(monat, 15) += 1
 
-                                        Case "Schicht7"
+                                        Case "Schicht10"
                                             statistik(13, 16) += 1
                                             statistik(monat, 16) += 1
 
-                                        Case "Schicht8"
+                                        Case "Sonstiges1"
                                             statistik(13, 17) += 1
                                             statistik(monat, 17) += 1
 
-
-                                        Case "Schicht9"
+                                        Case "Sonstiges2"
                                             statistik(13, 18) += 1
                                             statistik(monat, 18) += 1
 
-                                        Case "Schicht10"
+                                        Case "Sonstiges3"
                                             statistik(13, 19) += 1
                                             statistik(monat, 19) += 1
 
-                                        Case "Sonstiges1"
+                                        Case "Sonstiges4"
                                             statistik(13, 20) += 1
                                             statistik(monat, 20) += 1
 
-                                        Case "Sonstiges2"
+                                        Case "Sonstiges5"
                                             statistik(13, 21) += 1
                                             statistik(monat, 21) += 1
 
-                                        Case "Sonstiges3"
+                                        Case "Sonstiges6"
                                             statistik(13, 22) += 1
                                             statistik(monat, 22) += 1
 
-                                        Case "Sonstiges4"
+                                        Case "Sonstiges7"
                                             statistik(13, 23) += 1
                                             statistik(monat, 23) += 1
 
-                                        Case "Sonstiges5"
+                                        Case "Sonstiges8"
                                             statistik(13, 24) += 1
                                             statistik(monat, 24) += 1
 
-                                        Case "Sonstiges6"
+                                        Case "Sonstiges9"
                                             statistik(13, 25) += 1
                                             statistik(monat, 25) += 1
 
-                                        Case "Sonstiges7"
+                                        Case "Sonstiges10"
                                             statistik(13, 26) += 1
                                             statistik(monat, 26) += 1
 
-                                        Case "Sonstiges8"
-                                            statistik(13, 27) += 1
-                                            statistik(monat, 27) += 1
-
-                                        Case "Sonstiges9"
-                                            statistik(13, 28) += 1
-                                            statistik(monat, 28) += 1
-
-                                        Case "Sonstiges10"
-                                            statistik(13, 29) += 1
-                                            statistik(monat, 29) += 1
-
                                         Case "Sonstiges11"
-                                            statistik(13, 30) += 1
-                                            statistik(monat, 30) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges12"
-                                            statistik(13, 31) += 1
-                                            statistik(monat, 31) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges13"
-                                            statistik(13, 32) += 1
-                                            statistik(monat, 32) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges14"
-                                            statistik(13, 33) += 1
-                                            statistik(monat, 33) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges15"
-                                            statistik(13, 34) += 1
-                                            statistik(monat, 34) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges16"
-                                            statistik(13, 35) += 1
-                                            statistik(monat, 35) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges17"
-                                            statistik(13, 36) += 1
-                                            statistik(monat, 36) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
 
                                         Case "Sonstiges18"
-                                            statistik(13, 37) += 1
-                                            statistik(monat, 37) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges19"
-                                            statistik(13, 38) += 1
-                                            statistik(monat, 38) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges20"
-                                            statistik(13, 39) += 1
-                                            statistik(monat, 39) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges21"
-                                            statistik(13, 40) += 1
-                                            statistik(monat, 40) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges22"
-                                            statistik(13, 41) += 1
-                                            statistik(monat, 41) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges23"
-                                            statistik(13, 42) += 1
-                                            statistik(monat, 42) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges24"
-                                            statistik(13, 43) += 1
-                                            statistik(monat, 43) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges25"
-                                            statistik(13, 44) += 1
-                                            statistik(monat, 44) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges26"
-                                            statistik(13, 45) += 1
-                                            statistik(monat, 45) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges27"
-                                            statistik(13, 46) += 1
-                                            statistik(monat, 46) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges28"
-                                            statistik(13, 47) += 1
-                                            statistik(monat, 47) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges29"
-                                            statistik(13, 48) += 1
-                                            statistik(monat, 48) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges30"
-                                            statistik(13, 49) += 1
-                                            statistik(monat, 49) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges31"
-                                            statistik(13, 50) += 1
-                                            statistik(monat, 50) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges32"
-                                            statistik(13, 51) += 1
-                                            statistik(monat, 51) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges33"
-                                            statistik(13, 52) += 1
-                                            statistik(monat, 52) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges34"
-                                            statistik(13, 53) += 1
-                                            statistik(monat, 53) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges35"
-                                            statistik(13, 54) += 1
-                                            statistik(monat, 54) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges36"
-                                            statistik(13, 55) += 1
-                                            statistik(monat, 55) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges37"
-                                            statistik(13, 56) += 1
-                                            statistik(monat, 56) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges38"
-                                            statistik(13, 57) += 1
-                                            statistik(monat, 57) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges39"
-                                            statistik(13, 58) += 1
-                                            statistik(monat, 58) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges40"
-                                            statistik(13, 59) += 1
-                                            statistik(monat, 59) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges41"
-                                            statistik(13, 60) += 1
-                                            statistik(monat, 60) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges42"
-                                            statistik(13, 61) += 1
-                                            statistik(monat, 61) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges43"
-                                            statistik(13, 62) += 1
-                                            statistik(monat, 62) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges44"
-                                            statistik(13, 63) += 1
-                                            statistik(monat, 63) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges45"
-                                            statistik(13, 64) += 1
-                                            statistik(monat, 64) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges46"
-                                            statistik(13, 65) += 1
-                                            statistik(monat, 65) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges47"
-                                            statistik(13, 66) += 1
-                                            statistik(monat, 66) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
 
                                         Case "Sonstiges48"
-                                            statistik(13, 67) += 1
-                                            statistik(monat, 67) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges49"
-                                            statistik(13, 68) += 1
-                                            statistik(monat, 68) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
                                         Case "Sonstiges50"
-                                            statistik(13, 69) += 1
-                                            statistik(monat, 69) += 1
+                                            statistik(13, 26) += 1
+                                            statistik(monat, 26) += 1
 
 
                                     End Select
                                     ' Minutes are summed as Single for every day of an active
                                     ' month, including days 29 to 31 of shorter months.
-                                    statistik(monat, 7) += p.zeiten(tag, monat, 11).TotalMinutes
-                                    statistik(13, 7) += p.zeiten(tag, monat, 11).TotalMinutes
+                                    statistik(monat, 27) += p.zeiten(tag, monat, 11).TotalMinutes
+                                    statistik(13, 27) += p.zeiten(tag, monat, 11).TotalMinutes
                                     ' Net overtime per day is slot 13 minus slot 14, in minutes.
-                                    statistik(monat, 8) += p.zeiten(tag, monat, 13).TotalMinutes
-                                    statistik(13, 8) += p.zeiten(tag, monat, 13).TotalMinutes
-                                    statistik(monat, 8) -= p.zeiten(tag, monat, 14).TotalMinutes
-                                    statistik(13, 8) -= p.zeiten(tag, monat, 14).TotalMinutes
+                                    statistik(monat, 28) += p.zeiten(tag, monat, 13).TotalMinutes
+                                    statistik(13, 28) += p.zeiten(tag, monat, 13).TotalMinutes
+                                    statistik(monat, 28) -= p.zeiten(tag, monat, 14).TotalMinutes
+                                    statistik(13, 28) -= p.zeiten(tag, monat, 14).TotalMinutes
 
 
                                 End If
@@ -1064,11 +1065,10 @@ Public Class Class_Mitglieder
     End Sub
 
     ''' <summary>
-    ''' Same statistics for one employee, with its own column layout: 1 leave, 2 sick, 3 trip, 4
+    ''' Same statistics for one employee, in the same column layout: 1 leave, 2 sick, 3 trip, 4
     ''' training, 5 overtime days, 6 flexi days, 7–16 Schicht1–10, 17–25 Sonstiges1–9, 26
     ''' Sonstiges10 to 40 together, 27 time-account minutes, 28 overtime minutes, 29 points.
-    ''' Sonstiges41 and higher are not counted. Readers of statistik must know which overload filled
-    ''' it.
+    ''' Sonstiges41 and higher are not counted here.
     ''' </summary>
     Public Sub berechneStatistik(ByVal mitarbeiter As Class_Mitglieder)
         Try

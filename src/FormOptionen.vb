@@ -15,6 +15,8 @@ Public Class FormOptionen
 
         ' Right after Clear the count is always 0, so the block below always runs.
         ComboBoxSchicht.Items.Clear()
+        ListBoxAuswahlBox.Items.Clear()
+        ComboBoxAutoEintrag.Items.Clear()
         ' Löschen der vorhandenen Elemente
         If ComboBoxSchicht.Items.Count = 0 Then
             ' Auswahlboxen beschriften

@@ -14,9 +14,6 @@ Public Class FrmEinstellungen
             FrmMain.TextBoxTitel.Text = prg.titel
             FrmMain.TextBoxTitelZeiten.Text = prg.titelZeiten
         End If
-        ' SelectedIndex is 0 to 11, so monatStart becomes 1 to 12.
-        prg.monatStart = ComboBoxMonat.SelectedIndex + 1
-        prg.jahr = CInt(ComboBoxJahr.Text)
         If Not Me.CheckBoxTeams.Checked Then
             ma.Clear()
             teams.Clear()
@@ -50,6 +47,10 @@ Public Class FrmEinstellungen
             Next
 
         End If
+        ' The carry-over above is worked out on the old calendar; the new year starts here.
+        ' SelectedIndex is 0 to 11, so monatStart becomes 1 to 12.
+        prg.monatStart = ComboBoxMonat.SelectedIndex + 1
+        prg.jahr = CInt(ComboBoxJahr.Text)
 
         For MonatIndex As Integer = 1 To 12
             For TagIndex As Integer = 1 To 31

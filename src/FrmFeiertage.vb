@@ -161,7 +161,7 @@ Public Class FrmFeiertage
                     If stellung = "Berlin" Or stellung = "Mecklenburg-Vorpommern" Then
                         feiertag(i).enable = 1
                     End If
-                ElseIf feiertag(i).name = "Ostersonntag" Or feiertag(i).name = "Pfingssonntag" Then
+                ElseIf feiertag(i).name = "Ostersonntag" Or feiertag(i).name = "Pfingstsonntag" Then
                     If stellung = "Brandenburg" Then
                         feiertag(i).enable = 1
                     End If

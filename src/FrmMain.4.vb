@@ -299,7 +299,7 @@ Partial Public Class FrmMain
                     x_merke += 1
                     If mousestatus = 2 Then
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                            punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = ""
+                            punkteWert(CInt(y_terminlaenge)).tag(x_merke, prg.monat, 0) = ""
                         Else
                             If My.Settings.AnzeigeMitarbeiter Then
                                 maSel.tag(x_merke, monatcount, 0) = ""
@@ -309,7 +309,7 @@ Partial Public Class FrmMain
                         End If
                     ElseIf mousestatus = 1 And Mtag(x_merke) = True Then
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                            punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert"
+                            punkteWert(CInt(y_terminlaenge)).tag(x_merke, prg.monat, 0) = "markiert"
                         Else
                             If My.Settings.AnzeigeMitarbeiter Then
                                 maSel.tag(x_merke, monatcount, 0) = "markiert"
@@ -324,7 +324,7 @@ Partial Public Class FrmMain
 
                     If mousestatus = 2 Then
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                            punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = ""
+                            punkteWert(CInt(y_terminlaenge)).tag(x_merke, prg.monat, 0) = ""
                         Else
                             If My.Settings.AnzeigeMitarbeiter Then
                                 maSel.tag(x_merke, monatcount, 0) = ""
@@ -334,7 +334,7 @@ Partial Public Class FrmMain
                         End If
                     ElseIf mousestatus = 1 And Mtag(x_merke) = True Then
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Punkte Then
-                            punkteWert(CInt(y_terminlaenge)).tag(CInt(x_terminlaenge), prg.monat, 0) = "markiert"
+                            punkteWert(CInt(y_terminlaenge)).tag(x_merke, prg.monat, 0) = "markiert"
                         Else
                             If My.Settings.AnzeigeMitarbeiter Then
                                 maSel.tag(x_merke, monatcount, 0) = "markiert"

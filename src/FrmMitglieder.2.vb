@@ -38,14 +38,12 @@ Partial Public Class FrmMitglieder
 
             'Listbox FrmMitarbeiter refreshen
 
-            i = ListBoxMitarbeiter.SelectedIndex
             ListBoxMitarbeiter.Items.Clear()
             For Each ma11 As Class_Mitglieder In ma.Values
                 ListBoxMitarbeiter.Items.Add(ma11.name)
             Next
-            ' The selection is restored by position, not by name. It lands on the renamed entry
-            ' only while that entry keeps its place in ma.Values.
-            ListBoxMitarbeiter.SelectedIndex = i
+            ' The list is sorted, so the renamed entry is selected by its name.
+            ListBoxMitarbeiter.SelectedItem = maSel.name
 
         End If
     End Sub
@@ -137,7 +135,7 @@ Partial Public Class FrmMitglieder
             ButtonTeamMitarbeiterDelete.Enabled = False
         End If
     End Sub
-    Private Sub CheckedListBoxArbeitstage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckedListBoxArbeitstage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckedListBoxArbeitstage.LostFocus
         For i As Integer = 1 To 8
             maSel.Arbeitstage(i) = CheckedListBoxArbeitstage.GetItemCheckState(i - 1)
         Next

@@ -198,10 +198,10 @@ Partial Public Class FrmMitglieder
             ' RestZeitkonto is split into hours and minutes. Integer division truncates toward
             ' zero, and the minutes are taken from the absolute value, so only the hour field
             ' carries the sign. For example, -125 gives -2 hours and 125 - 120 = 5 minutes.
-            NumericUpDownRestZeitMin.Value = Math.Abs(maSel.RestZeitkonto) - Math.Abs(maSel.RestZeitkonto) \ 60 * 60
+            NumericUpDownRestZeitMin.Value = Math.Abs(maSel.RestZeitkonto) - (Math.Abs(maSel.RestZeitkonto) \ 60) * 60
             NumericUpDownRestÜZeitStd.Value = maSel.RestÜberzeit \ 60
             ' The overtime balance is split the same way as RestZeitkonto above.
-            NumericUpDownRestÜZeitMin.Value = Math.Abs(maSel.RestÜberzeit) - Math.Abs(maSel.RestÜberzeit) \ 60 * 60
+            NumericUpDownRestÜZeitMin.Value = Math.Abs(maSel.RestÜberzeit) - (Math.Abs(maSel.RestÜberzeit) \ 60) * 60
 
             'Allgemein
             TextBoxBemerkung.Text = maSel.Bemerkung
@@ -260,29 +260,29 @@ Partial Public Class FrmMitglieder
 
 
             'Monatsstunden
-            Me.NumericUpDownStunden1.Value = maSel.ArbeitszeitMonat(1).TotalHours
+            Me.NumericUpDownStunden1.Value = Fix(maSel.ArbeitszeitMonat(1).TotalHours)
             Me.NumericUpDownMinunten1.Value = maSel.ArbeitszeitMonat(1).Minutes
-            Me.NumericUpDownStunden2.Value = maSel.ArbeitszeitMonat(2).TotalHours
+            Me.NumericUpDownStunden2.Value = Fix(maSel.ArbeitszeitMonat(2).TotalHours)
             Me.NumericUpDownMinunten2.Value = maSel.ArbeitszeitMonat(2).Minutes
-            Me.NumericUpDownStunden3.Value = maSel.ArbeitszeitMonat(3).TotalHours
+            Me.NumericUpDownStunden3.Value = Fix(maSel.ArbeitszeitMonat(3).TotalHours)
             Me.NumericUpDownMinunten3.Value = maSel.ArbeitszeitMonat(3).Minutes
-            Me.NumericUpDownStunden4.Value = maSel.ArbeitszeitMonat(4).TotalHours
+            Me.NumericUpDownStunden4.Value = Fix(maSel.ArbeitszeitMonat(4).TotalHours)
             Me.NumericUpDownMinunten4.Value = maSel.ArbeitszeitMonat(4).Minutes
-            Me.NumericUpDownStunden5.Value = maSel.ArbeitszeitMonat(5).TotalHours
+            Me.NumericUpDownStunden5.Value = Fix(maSel.ArbeitszeitMonat(5).TotalHours)
             Me.NumericUpDownMinunten5.Value = maSel.ArbeitszeitMonat(5).Minutes
-            Me.NumericUpDownStunden6.Value = maSel.ArbeitszeitMonat(6).TotalHours
+            Me.NumericUpDownStunden6.Value = Fix(maSel.ArbeitszeitMonat(6).TotalHours)
             Me.NumericUpDownMinunten6.Value = maSel.ArbeitszeitMonat(6).Minutes
-            Me.NumericUpDownStunden7.Value = maSel.ArbeitszeitMonat(7).TotalHours
+            Me.NumericUpDownStunden7.Value = Fix(maSel.ArbeitszeitMonat(7).TotalHours)
             Me.NumericUpDownMinunten7.Value = maSel.ArbeitszeitMonat(7).Minutes
-            Me.NumericUpDownStunden8.Value = maSel.ArbeitszeitMonat(8).TotalHours
+            Me.NumericUpDownStunden8.Value = Fix(maSel.ArbeitszeitMonat(8).TotalHours)
             Me.NumericUpDownMinunten8.Value = maSel.ArbeitszeitMonat(8).Minutes
-            Me.NumericUpDownStunden9.Value = maSel.ArbeitszeitMonat(9).TotalHours
+            Me.NumericUpDownStunden9.Value = Fix(maSel.ArbeitszeitMonat(9).TotalHours)
             Me.NumericUpDownMinunten9.Value = maSel.ArbeitszeitMonat(9).Minutes
-            Me.NumericUpDownStunden10.Value = maSel.ArbeitszeitMonat(10).TotalHours
+            Me.NumericUpDownStunden10.Value = Fix(maSel.ArbeitszeitMonat(10).TotalHours)
             Me.NumericUpDownMinunten10.Value = maSel.ArbeitszeitMonat(10).Minutes
-            Me.NumericUpDownStunden11.Value = maSel.ArbeitszeitMonat(11).TotalHours
+            Me.NumericUpDownStunden11.Value = Fix(maSel.ArbeitszeitMonat(11).TotalHours)
             Me.NumericUpDownMinunten11.Value = maSel.ArbeitszeitMonat(11).Minutes
-            Me.NumericUpDownStunden12.Value = maSel.ArbeitszeitMonat(12).TotalHours
+            Me.NumericUpDownStunden12.Value = Fix(maSel.ArbeitszeitMonat(12).TotalHours)
             Me.NumericUpDownMinunten12.Value = maSel.ArbeitszeitMonat(12).Minutes
 
             For i As Integer = 1 To 12

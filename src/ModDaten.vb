@@ -681,6 +681,8 @@ Module ModDaten
 
                             If schriftFett Then style = style Or FontStyle.Bold
                             If schriftKurisiv Then style = style Or FontStyle.Italic
+                            If schriftStrich Then style = style Or FontStyle.Underline
+                            If schriftStrike Then style = style Or FontStyle.Strikeout
 
 
                             inbox.Font = New Font(sschriftart, sschriftgröße, style)
