@@ -9,6 +9,9 @@ Public Module Programm
         If Not gestartet Then
             ' Wie beim Programmstart: erst entsteht das Hauptfenster, dann initialisiert sein Load main.
             Dim hauptfenster As FrmMain = DravaVik.My.MyProject.Forms.FrmMain
+            ' FrmMain_Load misst vor main die Bildschirmauflösung (Pixel je Millimeter).
+            ModInit.x_screen = 96 / 25.4
+            ModInit.y_screen = 96 / 25.4
             ModInit.main()
             gestartet = True
         End If
