@@ -455,23 +455,25 @@ Partial Class FrmDruck
         '
         'NumericUpDownY
         '
+        Me.NumericUpDownY.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "DruckProzentY", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.NumericUpDownY.Location = New System.Drawing.Point(160, 118)
         Me.NumericUpDownY.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
         Me.NumericUpDownY.Minimum = New Decimal(New Integer() {10, 0, 0, 0})
         Me.NumericUpDownY.Name = "NumericUpDownY"
         Me.NumericUpDownY.Size = New System.Drawing.Size(112, 31)
         Me.NumericUpDownY.TabIndex = 16
-        Me.NumericUpDownY.Value = New Decimal(New Integer() {100, 0, 0, 0})
+        Me.NumericUpDownY.Value = My.MySettings.Default.DruckProzentY
         '
         'NumericUpDownX
         '
+        Me.NumericUpDownX.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "DruckProzentX", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.NumericUpDownX.Location = New System.Drawing.Point(160, 59)
         Me.NumericUpDownX.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
         Me.NumericUpDownX.Minimum = New Decimal(New Integer() {10, 0, 0, 0})
         Me.NumericUpDownX.Name = "NumericUpDownX"
         Me.NumericUpDownX.Size = New System.Drawing.Size(112, 31)
         Me.NumericUpDownX.TabIndex = 13
-        Me.NumericUpDownX.Value = New Decimal(New Integer() {100, 0, 0, 0})
+        Me.NumericUpDownX.Value = My.MySettings.Default.DruckProzentX
         '
         'PrintDocumentZeitkonto
         '

@@ -1,7 +1,7 @@
 Public Class FrmDruck
     Dim merke_team As Integer
 
-    Private Declare Function GetDeviceCaps Lib "gdi32.dll" (ByVal hdc As IntPtr, ByVal nIndex As Long) As Integer
+    Private Declare Function GetDeviceCaps Lib "gdi32.dll" (ByVal hdc As IntPtr, ByVal nIndex As Integer) As Integer
 
     ''' <summary>
     ''' Members still to print in staff mode. The PrintPage handlers take one member per page.
@@ -110,9 +110,9 @@ Public Class FrmDruck
                 ' replaces the previous file.
                 If isPDF Or isMail Then
                     PrintDocumentDienstplan.PrinterSettings.PrinterName = My.Settings.PDF
-                    PrintDocumentDienstplan.PrinterSettings.PrintToFile = True
                     If isMail Then
-                        PrintDocumentDienstplan.PrinterSettings.PrintFileName = My.Computer.FileSystem.SpecialDirectories.Temp + "\DravaVik.pdf"
+                        PrintDocumentDienstplan.PrinterSettings.PrintToFile = True
+                        PrintDocumentDienstplan.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
                     End If
                     PrintDocumentDienstplan.Print()
                 Else
@@ -136,9 +136,9 @@ Public Class FrmDruck
                 page = NumericUpDownVon.Value
                 If isPDF Or isMail Then
                     PrintDocumentZeitkonto.PrinterSettings.PrinterName = My.Settings.PDF
-                    PrintDocumentZeitkonto.PrinterSettings.PrintToFile = True
                     If isMail Then
-                        PrintDocumentZeitkonto.PrinterSettings.PrintFileName = My.Computer.FileSystem.SpecialDirectories.Temp + "\DravaVik.pdf"
+                        PrintDocumentZeitkonto.PrinterSettings.PrintToFile = True
+                        PrintDocumentZeitkonto.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
                     End If
                     PrintDocumentZeitkonto.Print()
                 Else
@@ -157,9 +157,9 @@ Public Class FrmDruck
                 PrintDocumentPunkte.DefaultPageSettings.Landscape = True
                 If isPDF Or isMail Then
                     PrintDocumentPunkte.PrinterSettings.PrinterName = My.Settings.PDF
-                    PrintDocumentPunkte.PrinterSettings.PrintToFile = True
                     If isMail Then
-                        PrintDocumentPunkte.PrinterSettings.PrintFileName = My.Computer.FileSystem.SpecialDirectories.Temp + "\DravaVik.pdf"
+                        PrintDocumentPunkte.PrinterSettings.PrintToFile = True
+                        PrintDocumentPunkte.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
                     End If
                     PrintDocumentPunkte.Print()
                 Else
@@ -179,9 +179,9 @@ Public Class FrmDruck
                 PrintDocumentStatistik.DefaultPageSettings.Landscape = True
                 If isPDF Or isMail Then
                     PrintDocumentStatistik.PrinterSettings.PrinterName = My.Settings.PDF
-                    PrintDocumentStatistik.PrinterSettings.PrintToFile = True
                     If isMail Then
-                        PrintDocumentStatistik.PrinterSettings.PrintFileName = My.Computer.FileSystem.SpecialDirectories.Temp + "\DravaVik.pdf"
+                        PrintDocumentStatistik.PrinterSettings.PrintToFile = True
+                        PrintDocumentStatistik.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
                     End If
                     PrintDocumentStatistik.Print()
                 Else
@@ -201,9 +201,9 @@ Public Class FrmDruck
 
                 If isPDF Or isMail Then
                     PrintDocumentLegende.PrinterSettings.PrinterName = My.Settings.PDF
-                    PrintDocumentLegende.PrinterSettings.PrintToFile = True
                     If isMail Then
-                        PrintDocumentLegende.PrinterSettings.PrintFileName = My.Computer.FileSystem.SpecialDirectories.Temp + "\DravaVik.pdf"
+                        PrintDocumentLegende.PrinterSettings.PrintToFile = True
+                        PrintDocumentLegende.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
                     End If
                     PrintDocumentLegende.Print()
                 Else
@@ -235,6 +235,13 @@ Public Class FrmDruck
         drucken = False
         Class_Mitglieder.createMalist()
         ClassAnzeige.refresh()
+        ' A PDF or mail run leaves the PDF printer and the file output on the documents; the next
+        ' run starts again from the default printer.
+        If isPDF Or isMail Then
+            For Each dokument As Printing.PrintDocument In {PrintDocumentDienstplan, PrintDocumentZeitkonto, PrintDocumentPunkte, PrintDocumentStatistik, PrintDocumentLegende}
+                dokument.PrinterSettings = New Printing.PrinterSettings
+            Next
+        End If
         isPDF = False
         isMail = False
 
@@ -487,12 +494,15 @@ Public Class FrmDruck
 
                 Dim dHdc As IntPtr
                 dHdc = e.Graphics.GetHdc()
+                Try
 
-                ' get the amount of horizontal and vertical adjustment
-                dChangeUnitsX = GetDeviceCaps(dHdc, 112)
-                dChangeUnitsY = GetDeviceCaps(dHdc, 113)
-                ' translate all co-ordinates 
-                e.Graphics.ReleaseHdc(dHdc)
+                    ' get the amount of horizontal and vertical adjustment
+                    dChangeUnitsX = GetDeviceCaps(dHdc, 112)
+                    dChangeUnitsY = GetDeviceCaps(dHdc, 113)
+                    ' translate all co-ordinates 
+                Finally
+                    e.Graphics.ReleaseHdc(dHdc)
+                End Try
                 ' The HDC has to be released first, because GDI+ refuses further calls on a
                 ' Graphics while its HDC is held. The offset is converted from device dots using
                 ' dots per millimetre: at 600 dpi, 118 dots / (600 / 25.4) ≈ 5. This is the
@@ -631,12 +641,15 @@ Public Class FrmDruck
 
                 Dim dHdc As IntPtr
                 dHdc = e.Graphics.GetHdc()
+                Try
 
-                ' get the amount of horizontal and vertical adjustment
-                dChangeUnitsX = GetDeviceCaps(dHdc, 112)
-                dChangeUnitsY = GetDeviceCaps(dHdc, 113)
-                ' translate all co-ordinates 
-                e.Graphics.ReleaseHdc(dHdc)
+                    ' get the amount of horizontal and vertical adjustment
+                    dChangeUnitsX = GetDeviceCaps(dHdc, 112)
+                    dChangeUnitsY = GetDeviceCaps(dHdc, 113)
+                    ' translate all co-ordinates 
+                Finally
+                    e.Graphics.ReleaseHdc(dHdc)
+                End Try
                 e.Graphics.TranslateTransform(-dChangeUnitsX / (e.Graphics.DpiX / 25.4), -dChangeUnitsY / (e.Graphics.DpiY / 25.4))
 
             Catch ex As Exception
@@ -712,12 +725,15 @@ Public Class FrmDruck
 
                 Dim dHdc As IntPtr
                 dHdc = e.Graphics.GetHdc()
+                Try
 
-                ' get the amount of horizontal and vertical adjustment
-                dChangeUnitsX = GetDeviceCaps(dHdc, 112)
-                dChangeUnitsY = GetDeviceCaps(dHdc, 113)
-                ' translate all co-ordinates 
-                e.Graphics.ReleaseHdc(dHdc)
+                    ' get the amount of horizontal and vertical adjustment
+                    dChangeUnitsX = GetDeviceCaps(dHdc, 112)
+                    dChangeUnitsY = GetDeviceCaps(dHdc, 113)
+                    ' translate all co-ordinates 
+                Finally
+                    e.Graphics.ReleaseHdc(dHdc)
+                End Try
                 e.Graphics.TranslateTransform(-dChangeUnitsX / (e.Graphics.DpiX / 25.4), -dChangeUnitsY / (e.Graphics.DpiY / 25.4))
 
             Catch ex As Exception
@@ -777,12 +793,15 @@ Public Class FrmDruck
 
                 Dim dHdc As IntPtr
                 dHdc = e.Graphics.GetHdc()
+                Try
 
-                ' get the amount of horizontal and vertical adjustment
-                dChangeUnitsX = GetDeviceCaps(dHdc, 112)
-                dChangeUnitsY = GetDeviceCaps(dHdc, 113)
-                ' translate all co-ordinates 
-                e.Graphics.ReleaseHdc(dHdc)
+                    ' get the amount of horizontal and vertical adjustment
+                    dChangeUnitsX = GetDeviceCaps(dHdc, 112)
+                    dChangeUnitsY = GetDeviceCaps(dHdc, 113)
+                    ' translate all co-ordinates 
+                Finally
+                    e.Graphics.ReleaseHdc(dHdc)
+                End Try
                 e.Graphics.TranslateTransform(-dChangeUnitsX / (e.Graphics.DpiX / 25.4), -dChangeUnitsY / (e.Graphics.DpiY / 25.4))
 
             Catch ex As Exception
@@ -957,12 +976,15 @@ Public Class FrmDruck
 
                 Dim dHdc As IntPtr
                 dHdc = e.Graphics.GetHdc()
+                Try
 
-                ' get the amount of horizontal and vertical adjustment
-                dChangeUnitsX = GetDeviceCaps(dHdc, 112)
-                dChangeUnitsY = GetDeviceCaps(dHdc, 113)
-                ' translate all co-ordinates 
-                e.Graphics.ReleaseHdc(dHdc)
+                    ' get the amount of horizontal and vertical adjustment
+                    dChangeUnitsX = GetDeviceCaps(dHdc, 112)
+                    dChangeUnitsY = GetDeviceCaps(dHdc, 113)
+                    ' translate all co-ordinates 
+                Finally
+                    e.Graphics.ReleaseHdc(dHdc)
+                End Try
                 e.Graphics.TranslateTransform(-dChangeUnitsX / (e.Graphics.DpiX / 25.4), -dChangeUnitsY / (e.Graphics.DpiY / 25.4))
 
             Catch ex As Exception
@@ -1092,6 +1114,8 @@ Public Class FrmDruck
         ' PerformClick runs the whole print synchronously, so the temp file is written before the
         ' mail form opens.
         If isOkay Then
+            ' The recipient starts empty; a staff mail fills it in while printing.
+            FormMail.TextBoxEmpfänger.Text = ""
             isMail = True
             ButtonDrucken.PerformClick()
             FormMail.ShowDialog()

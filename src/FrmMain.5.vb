@@ -401,16 +401,21 @@ Partial Public Class FrmMain
         e.Graphics.ResetTransform()
         Try
             Dim HDC As IntPtr
+            Dim OffsetX, OffsetY As Integer
             HDC = e.Graphics.GetHdc()
+            Try
 
-            ' GetDeviceCaps indexes 112 and 113 give the unprintable margin in device pixels.
-            ' Graphics for a printer already starts at that margin, so it is subtracted to make
-            ' page coordinates refer to the paper edge.
-            Dim OffsetX As Integer = GetDeviceCaps(HDC, 112L) ' PHYSICALOFFSETX
-            Dim OffsetY As Integer = GetDeviceCaps(HDC, 113L) ' PHYSICALOFFSETY
+                ' GetDeviceCaps indexes 112 and 113 give the unprintable margin in device pixels.
+                ' Graphics for a printer already starts at that margin, so it is subtracted to make
+                ' page coordinates refer to the paper edge.
+                OffsetX = GetDeviceCaps(HDC, 112) ' PHYSICALOFFSETX
+                OffsetY = GetDeviceCaps(HDC, 113) ' PHYSICALOFFSETY
 
-            ' The HDC must be released before the Graphics object is used again.
-            e.Graphics.ReleaseHdc(HDC)
+            Finally
+                ' The HDC must be released before the Graphics object is used again, also when
+                ' GetDeviceCaps fails (no gdi32 under Mono); the page then prints uncorrected.
+                e.Graphics.ReleaseHdc(HDC)
+            End Try
             ' Pixels are turned into millimetres to match PageUnit. For example, 100 px at 600 dpi
             ' gives 100 / (600 / 25.4) ≈ 4.23 mm.
             e.Graphics.TranslateTransform(-OffsetX / (e.Graphics.DpiX / 25.4), -OffsetY / (e.Graphics.DpiY / 25.4))

@@ -44,5 +44,5 @@ Partial Public Class FrmMain
     ''' This declaration takes no string arguments, so the missing Ansi/Unicode modifier does not
     ''' change how it marshals. Being Private, it can be called only from inside FrmMain.
     ''' </summary>
-    Private Declare Function GetDeviceCaps Lib "gdi32.dll" (ByVal hdc As IntPtr, ByVal nIndex As Long) As Integer
+    Private Declare Function GetDeviceCaps Lib "gdi32.dll" (ByVal hdc As IntPtr, ByVal nIndex As Integer) As Integer
 End Class
