@@ -1,0 +1,167 @@
+' Druck, Export und Mail. Die Speichern-Dialoge der Exporte bestätigt ein Timer mit ihrem
+' Standardknopf, wie ein Benutzer, der den vorgeschlagenen Namen übernimmt.
+Public Class AusgabeTests
+
+    Private Shared Function Plan() As FrmMain
+        Programm.Start()
+        ModInit.ma.Clear()
+        ModInit.prg.jahr = 2025
+        ModInit.prg.monatStart = 1
+        For Each name In {"Anna", "Ben"}
+            Class_Mitglieder.AddMitarbeiter(name)
+        Next
+        ModInit.ma("Anna").tag(3, 1) = "Urlaub"
+        ModInit.ma("Anna").tag(4, 1, 3) = "Arzt"
+        ModInit.ma("Ben").tag(10, 2) = "Schicht1"
+        ModInit.ma("Ben").zeiten(10, 2, 1) = New TimeSpan(6, 0, 0)
+        ModInit.ma("Ben").zeiten(10, 2, 2) = New TimeSpan(14, 30, 0)
+        Return DravaVik.My.MyProject.Forms.FrmMain
+    End Function
+
+    Private Shared Sub MitDialogBestaetigung(handler As Action)
+        Dim timer As New Timer With {.Interval = 1500}
+        AddHandler timer.Tick, Sub()
+                                   timer.Stop()
+                                   Dim dialog = Application.OpenForms(Application.OpenForms.Count - 1)
+                                   dialog.AcceptButton.PerformClick()
+                               End Sub
+        timer.Start()
+        handler()
+        timer.Dispose()
+    End Sub
+
+    Private Shared Sub Aufruf(frm As Object, methode As String)
+        frm.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub CsvExportSchreibtKopfUndEineZeileJeMitarbeiterUndTag()
+        Dim frm = Plan()
+        Dim ordner = IO.Path.Combine(IO.Path.GetTempPath(), "dravavik-csv")
+        IO.Directory.CreateDirectory(ordner)
+        Dim datei = IO.Path.Combine(ordner, "export.csv")
+        If IO.File.Exists(datei) Then IO.File.Delete(datei)
+        ModInit.prg.dateiSelect = IO.Path.Combine(ordner, "export.sfdpl")
+        MitDialogBestaetigung(Sub() Aufruf(frm, "ExportAlsExcelCSVToolStripMenuItem_Click"))
+        Dim zeilen = IO.File.ReadAllLines(IO.Directory.GetFiles(ordner)(0), Text.Encoding.Default).Where(Function(z) z <> "").ToArray()
+        Assert.StartsWith("Name;Datum;Wochentag;Eintrag;Bemerkung;", zeilen(0))
+        Assert.Equal(1 + 2 * 365, zeilen.Length)
+        Assert.Contains("Anna;3.1.2025;", zeilen.First(Function(z) z.StartsWith("Anna;3.1.2025;")))
+        Assert.Equal("Urlaub", zeilen.First(Function(z) z.StartsWith("Anna;3.1.2025;")).Split(";"c)(3))
+        Assert.Equal("Arzt", zeilen.First(Function(z) z.StartsWith("Anna;4.1.2025;")).Split(";"c)(4))
+        Dim ben = zeilen.First(Function(z) z.StartsWith("Ben;10.2.2025;")).Split(";"c)
+        Assert.Equal(ModInit.box("Schicht1").Bezeichnung, ben(3))
+        Assert.Equal("08:30", ben(13))
+    End Sub
+
+    <Fact>
+    Public Sub BildexportSchreibtJpegInSeitengroesse()
+        Dim frm = Plan()
+        DravaVik.My.MySettings.Default.AnzeigeMitarbeiter = False
+        ModInit.teamSel = ModInit.teams("Alle Mitarbeiter")
+        ModInit.teamSel.Mitarbeiter.Clear()
+        ModInit.teamSel.Mitarbeiter.AddRange({"Anna", "Ben"})
+        Class_Mitglieder.createMalist()
+        ModInit.prg.Anzeige = ClassProgramm.MyAnzeige.Dienstplan
+        ModInit.seite.randoben = 10
+        ModInit.h_termin = 8
+        ModInit.sf.PfadEigeneDateien = IO.Path.Combine(IO.Path.GetTempPath(), "dravavik-bild")
+        IO.Directory.CreateDirectory(ModInit.sf.PfadEigeneDateien)
+        Dim datei = IO.Path.Combine(ModInit.sf.PfadEigeneDateien, "DravaRa.jpg")
+        If IO.File.Exists(datei) Then IO.File.Delete(datei)
+        MitDialogBestaetigung(Sub() Aufruf(frm, "ExportAlsBilddateiToolStripMenuItem_Click"))
+        ' 296 mm breit, 10 + 100 + 2 * 8 mm hoch, bei 150 dpi.
+        Using bild = Image.FromFile(datei)
+            Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, bild.RawFormat.Guid)
+            Assert.Equal(New Size(1748, 744), bild.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DruckvorschauEinesZweimonatsplansHatZweiSeiten()
+        Plan()
+        DravaVik.My.MySettings.Default.AnzeigeMitarbeiter = False
+        ModInit.teamSel = ModInit.teams("Alle Mitarbeiter")
+        ModInit.teamSel.Mitarbeiter.Clear()
+        ModInit.teamSel.Mitarbeiter.AddRange({"Anna", "Ben"})
+        Class_Mitglieder.createMalist()
+        Dim frm As New FrmDruck
+        frm.RadioButtonDienstplan.Checked = True
+        frm.RadioButtonMonat.Checked = True
+        frm.NumericUpDownVon.Value = 1
+        frm.NumericUpDownBis.Value = 2
+        ModInit.page = 1
+        ModInit.prg.druckVorschau = True
+        Dim vorschau As New Printing.PreviewPrintController
+        frm.PrintDocumentDienstplan.PrintController = vorschau
+        frm.PrintDocumentDienstplan.Print()
+        ModInit.prg.druckVorschau = False
+        Assert.Equal(2, vorschau.GetPreviewPageInfo().Length)
+    End Sub
+
+    Private Shared Function MailFormular(anhang As String) As FormMail
+        Plan()
+        IO.File.WriteAllText(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf"), anhang)
+        Dim frm As New FormMail
+        frm.TextBoxAbsender.Text = "plan@example.test"
+        frm.TextBoxEmpfänger.Text = "anna@example.test;ben@example.test"
+        frm.TextBoxBetreff.Text = "Dienstplan Januar"
+        frm.TextBoxText.Text = "<p>Der Plan im Anhang</p>"
+        frm.CheckBoxAnhang.Checked = True
+        Return frm
+    End Function
+
+    Private Shared Function Eml(ordner As String) As String
+        Dim dateien = IO.Directory.GetFiles(ordner, "*.eml")
+        Assert.Single(dateien)
+        Return IO.File.ReadAllText(dateien(0))
+    End Function
+
+    Private Shared Sub PruefeMail(text As String, anhang As String)
+        Assert.Contains("Subject: Dienstplan Januar", text)
+        Assert.Contains("anna@example.test", text)
+        Assert.Contains("ben@example.test", text)
+        Assert.Contains("DravaVik.pdf", text)
+        Assert.Contains(Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(anhang)), text)
+    End Sub
+
+    <Fact>
+    Public Sub MailUeberSmtpKommtMitAnhangAn()
+        Dim ordner = IO.Path.Combine(IO.Path.GetTempPath(), "dravavik-smtp-" & Guid.NewGuid().ToString("N"))
+        Dim pfx = IO.Path.Combine(IO.Path.GetTempPath(), "dravavik-smtp.pfx")
+        If Not IO.File.Exists(pfx) Then
+            Process.Start("openssl", "req -x509 -newkey rsa:2048 -nodes -keyout " & pfx & ".key -out " & pfx & ".pem -days 3650 -subj /CN=localhost").WaitForExit()
+            Process.Start("openssl", "pkcs12 -export -out " & pfx & " -inkey " & pfx & ".key -in " & pfx & ".pem -passout pass: -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1").WaitForExit()
+        End If
+        Dim zertifikat As New Security.Cryptography.X509Certificates.X509Certificate2(pfx, "")
+        ' Statt cert-sync: der Test vertraut genau dem Zertifikat des Stand-ins.
+        Net.ServicePointManager.ServerCertificateValidationCallback = Function(s, c, k, f) c.GetCertHashString() = zertifikat.GetCertHashString()
+        Dim listener = Global.SmtpStandIn.SmtpStandIn.Starten(0, ordner, zertifikat)
+        Try
+            Dim frm = MailFormular("PDF-Inhalt SMTP")
+            With DravaVik.My.MySettings.Default
+                .MailIstOutlook = False
+                .MailServer = "localhost"
+                .MailPort = CType(listener.LocalEndpoint, Net.IPEndPoint).Port.ToString()
+                .MailBenutzer = "plan"
+                .P = "geheim"
+            End With
+            MitDialogBestaetigung(Sub() Aufruf(frm, "ButtonSenden_Click_1"))
+        Finally
+            listener.Stop()
+            Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
+        End Try
+        PruefeMail(Eml(ordner), "PDF-Inhalt SMTP")
+    End Sub
+
+    <Fact>
+    Public Sub MailUeberOutlookWirdAlsEmlGeschrieben()
+        Dim ordner = IO.Path.Combine(IO.Path.GetTempPath(), "dravavik-outlook-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("DRAVAVIK_OUTLOOK_DIR", ordner)
+        Dim frm = MailFormular("PDF-Inhalt Outlook")
+        DravaVik.My.MySettings.Default.MailIstOutlook = True
+        MitDialogBestaetigung(Sub() Aufruf(frm, "ButtonSenden_Click_1"))
+        DravaVik.My.MySettings.Default.MailIstOutlook = False
+        PruefeMail(Eml(ordner), "PDF-Inhalt Outlook")
+    End Sub
+End Class
