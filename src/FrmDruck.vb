@@ -113,6 +113,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentDienstplan.PrinterSettings.PrintToFile = True
                         PrintDocumentDienstplan.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
+                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        PrintDocumentDienstplan.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentDienstplan.Print()
                 Else
@@ -139,6 +141,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentZeitkonto.PrinterSettings.PrintToFile = True
                         PrintDocumentZeitkonto.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
+                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        PrintDocumentZeitkonto.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentZeitkonto.Print()
                 Else
@@ -160,6 +164,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentPunkte.PrinterSettings.PrintToFile = True
                         PrintDocumentPunkte.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
+                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        PrintDocumentPunkte.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentPunkte.Print()
                 Else
@@ -182,6 +188,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentStatistik.PrinterSettings.PrintToFile = True
                         PrintDocumentStatistik.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
+                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        PrintDocumentStatistik.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentStatistik.Print()
                 Else
@@ -204,6 +212,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentLegende.PrinterSettings.PrintToFile = True
                         PrintDocumentLegende.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
+                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        PrintDocumentLegende.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentLegende.Print()
                 Else
@@ -240,6 +250,7 @@ Public Class FrmDruck
         If isPDF Or isMail Then
             For Each dokument As Printing.PrintDocument In {PrintDocumentDienstplan, PrintDocumentZeitkonto, PrintDocumentPunkte, PrintDocumentStatistik, PrintDocumentLegende}
                 dokument.PrinterSettings = New Printing.PrinterSettings
+                dokument.PrintController = New PrintControllerWithStatusDialog(New Printing.StandardPrintController)
             Next
         End If
         isPDF = False
