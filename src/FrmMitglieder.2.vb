@@ -4,7 +4,7 @@ Partial Public Class FrmMitglieder
 #Region "Mitarbeiter Tab"
 
     Private Sub TextBoxName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxName.LostFocus
-        Dim ok, i, u As Integer
+        Dim ok, u As Integer
         ok = 0
         For Each ma1 As Class_Mitglieder In ma.Values
             ' maSel itself is skipped, so leaving the box with the name unchanged is not reported
