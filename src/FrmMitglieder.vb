@@ -10,7 +10,7 @@ Partial Public Class FrmMitglieder
             Class_Mitglieder.AddMitarbeiter("Neuer Mitarbeiter")
             ListBoxMitarbeiter.Items.Add("Neuer Mitarbeiter")
             ListBoxMitarbeiter.SelectedItem = "Neuer Mitarbeiter"
-            ComboBoxPunkte.SelectedItem = "keine"
+            ComboBoxPunkte.SelectedItem = "Punkte 1"
         End If
 
         ZeitKontrolle()
@@ -125,7 +125,7 @@ Partial Public Class FrmMitglieder
                 Call Class_Mitglieder.AddMitarbeiter(name)
                 Me.ListBoxMitarbeiter.Items.Add(name)
                 Me.ListBoxMitarbeiter.SelectedItem = name
-                Me.ComboBoxPunkte.SelectedItem = "keine"
+                Me.ComboBoxPunkte.SelectedItem = "Punkte 1"
             End If
         End If
         If Me.ListBoxMitarbeiter.Items.Count > 0 Then ButtonDeleteMitglied.Enabled = True
