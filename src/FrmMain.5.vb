@@ -731,6 +731,7 @@ Partial Public Class FrmMain
             If prg.filenameLock <> "" And File.Exists(prg.filenameLock) Then
                 File.Delete(prg.filenameLock)
             End If
+            prg.filenameLock = ""
             SpeichernUndFreigebenToolStripMenuItem.Visible = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -346,7 +346,6 @@ Module ModDaten
             Do 'Wegen Backupdatei Dardlung Datei beschädigt
                 Try
                     If prg.filenameLock <> "" And IO.File.Exists(prg.filenameLock) Then IO.File.Delete(prg.filenameLock)
-                    prg.dateiSelect = filename
                     If filenameWennBackupGenutzt <> "" Then
                         filename = filenameWennBackupGenutzt
                         filenameWennBackupGenutzt = ""
