@@ -644,7 +644,7 @@ Module ModDaten
                         feiertag(tadd).name = gbtr.ReadString
                         feiertag(tadd).text = gbtr.ReadString
                         feiertag(tadd).typ = gbtr.ReadSingle
-                        If feiertag(tadd).name = "" Or (tadd > 21 And feiertag(tadd).enable = 0) Then
+                        If feiertag(tadd).name = "" Or (tadd > 24 And feiertag(tadd).enable = 0) Then
                             tadd -= 1
                         End If
                     Next
