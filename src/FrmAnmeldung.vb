@@ -16,7 +16,8 @@ Public Class FrmAnmeldung
     End Function
 
     Private Sub FrmAnmeldung_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        ' Die Standardinstanz wird wiederverwendet: bei jedem Anzeigen die Namen neu lesen und das Passwort leeren.
+        ' Die Standardinstanz wird wiederverwendet: bei jedem Anzeigen die Namen neu lesen und das
+        ' Passwort leeren.
         If Not Me.Visible Then Exit Sub
         ComboBoxBenutzer.Items.Clear()
         Dim i As Integer = 0
@@ -42,7 +43,12 @@ Public Class FrmAnmeldung
         Me.Close()
     End Sub
 
-    Private Sub FrmAnmeldung_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Me.DialogResult <> DialogResult.OK Then user = -1
-    End Sub
+    ''' <summary>
+    ''' Ohne erfolgreiche Anmeldung ist user danach -1; erst nach dem Ende der Nachrichtenschleife
+    ''' gesetzt, damit kein Neuzeichnen des Hauptfensters user = -1 sieht.
+    ''' </summary>
+    Public Shadows Function ShowDialog() As DialogResult
+        ShowDialog = MyBase.ShowDialog()
+        If ShowDialog <> DialogResult.OK Then user = -1
+    End Function
 End Class
