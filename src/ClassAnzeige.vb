@@ -65,10 +65,10 @@ Public Class ClassAnzeige
 
             End If
 
-            ' 0.7 is the smallest zoom. It also applies after the page-width fit, so a narrow
-            ' panel still gets 0.7.
-            If My.Settings.Zoom < 0.7 Then
-                My.Settings.Zoom = 0.7
+            ' 0.5 is the smallest zoom, that of Ansicht > 50 %. It also applies after the
+            ' page-width fit, so a narrow panel still gets 0.5.
+            If My.Settings.Zoom < 0.5 Then
+                My.Settings.Zoom = 0.5
             End If
 
             Dim z_prozent As Single = My.Settings.Zoom ' Zoomfaktor in Prozent
@@ -277,26 +277,6 @@ Public Class ClassAnzeige
                 gr.PageUnit = System.Drawing.GraphicsUnit.Millimeter
 
                 iende = seite.randoben
-
-                ' Seite justieren
-                If drucken Then
-                    ' Print size correction in percent, where 100 means unchanged. Example:
-                    ' DruckProzentX 98 scales by 0.98.
-                    If Not (My.Settings.DruckProzentX = 100 And My.Settings.DruckProzentY = 100) Then
-                        gr.ScaleTransform(CSng(My.Settings.DruckProzentX / 100), CSng(My.Settings.DruckProzentY / 100))
-
-                    End If
-                End If
-
-                If drucken Then
-                    ' The offset is in page millimetres. It is added after the scaling with the
-                    ' default prepend order, so the scaling also applies to the offset. Example: 5
-                    ' mm at 98 % moves the page by 4.9 mm.
-                    If Not (My.Settings.DruckJustierungX = 0 And My.Settings.DruckJustierungY = 0) Then
-                        gr.TranslateTransform(CSng(My.Settings.DruckJustierungX), CSng(My.Settings.DruckJustierungY))
-
-                    End If
-                End If
 
 
                 myrect0 = New RectangleF
@@ -1583,21 +1563,6 @@ Public Class ClassAnzeige
                     iende = seite.randoben
 
 
-                    ' Seite justieren
-                    If drucken Then
-                        If Not (My.Settings.DruckProzentX = 100 And My.Settings.DruckProzentY = 100) Then
-                            gr.ScaleTransform(CSng(My.Settings.DruckProzentX / 100), CSng(My.Settings.DruckProzentY / 100))
-
-                        End If
-                    End If
-
-                    If drucken Then
-                        If Not (My.Settings.DruckJustierungX = 0 And My.Settings.DruckJustierungY = 0) Then
-                            gr.TranslateTransform(CSng(My.Settings.DruckJustierungX), CSng(My.Settings.DruckJustierungY))
-
-                        End If
-                    End If
-
 
                     myrect0 = New RectangleF
                     myrect0.X = seite.randlinks
@@ -2350,21 +2315,6 @@ Public Class ClassAnzeige
                     ' Seite justieren
                     iende = seite.randoben
 
-
-                    ' Seite justieren
-                    If drucken Then
-                        If Not (My.Settings.DruckProzentX = 100 And My.Settings.DruckProzentY = 100) Then
-                            gr.ScaleTransform(CSng(My.Settings.DruckProzentX / 100), CSng(My.Settings.DruckProzentY / 100))
-
-                        End If
-                    End If
-
-                    If drucken Then
-                        If Not (My.Settings.DruckJustierungX = 0 And My.Settings.DruckJustierungY = 0) Then
-                            gr.TranslateTransform(CSng(My.Settings.DruckJustierungX), CSng(My.Settings.DruckJustierungY))
-
-                        End If
-                    End If
 
 
                     myrect0 = New RectangleF

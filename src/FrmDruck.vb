@@ -31,7 +31,8 @@ Public Class FrmDruck
 
     End Sub
     Private Sub ButtonDrucken_Click(sender As Object, e As EventArgs) Handles ButtonDrucken.Click
-        ' Clears every member's selection marks (field 0), 12 months by 31 days, before any page is drawn.
+        ' Clears every member's selection marks (field 0), 12 months by 31 days, before any page
+        ' is drawn.
         ' Preview does the same.
         drucken = True
         For monate = 1 To 12
@@ -113,7 +114,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentDienstplan.PrinterSettings.PrintToFile = True
                         PrintDocumentDienstplan.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
-                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        ' Without the status dialog, whose Mono version asks for a file name again
+                        ' on each page.
                         PrintDocumentDienstplan.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentDienstplan.Print()
@@ -141,7 +143,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentZeitkonto.PrinterSettings.PrintToFile = True
                         PrintDocumentZeitkonto.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
-                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        ' Without the status dialog, whose Mono version asks for a file name again
+                        ' on each page.
                         PrintDocumentZeitkonto.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentZeitkonto.Print()
@@ -164,7 +167,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentPunkte.PrinterSettings.PrintToFile = True
                         PrintDocumentPunkte.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
-                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        ' Without the status dialog, whose Mono version asks for a file name again
+                        ' on each page.
                         PrintDocumentPunkte.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentPunkte.Print()
@@ -188,7 +192,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentStatistik.PrinterSettings.PrintToFile = True
                         PrintDocumentStatistik.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
-                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        ' Without the status dialog, whose Mono version asks for a file name again
+                        ' on each page.
                         PrintDocumentStatistik.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentStatistik.Print()
@@ -212,7 +217,8 @@ Public Class FrmDruck
                     If isMail Then
                         PrintDocumentLegende.PrinterSettings.PrintToFile = True
                         PrintDocumentLegende.PrinterSettings.PrintFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
-                        ' Without the status dialog, whose Mono version asks for a file name again on each page.
+                        ' Without the status dialog, whose Mono version asks for a file name again
+                        ' on each page.
                         PrintDocumentLegende.PrintController = New Printing.StandardPrintController
                     End If
                     PrintDocumentLegende.Print()
@@ -352,8 +358,8 @@ Public Class FrmDruck
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        ' druckVorschau makes the PrintPage handlers skip the printer offset, scale and
-        ' adjustment. It must be reset afterwards, or later real prints would skip them too.
+        ' druckVorschau makes the PrintPage handlers skip the printer offset. It must be reset
+        ' afterwards, or later real prints would skip it too.
         prg.druckVorschau = True
 
         drucken = True
@@ -495,8 +501,8 @@ Public Class FrmDruck
 
         ' Each page starts from the identity transform, so only the transforms below apply.
         e.Graphics.ResetTransform()
-        ' Preview skips the hardware offset, scale and adjustment. Only real printing and PDF or
-        ' mail output get them.
+        ' Preview skips the hardware offset. Only real printing and PDF or mail output get it;
+        ' the scale and adjustment below apply to both, so preview and paper agree.
         If Not prg.druckVorschau Then
             Try
 
@@ -523,18 +529,18 @@ Public Class FrmDruck
             Catch ex As Exception
                 sf.fehlerLog("getdc - " + ex.Message)
             End Try
-            ' 100 percent on both axes leaves the page unscaled. The values come from
-            ' NumericUpDownX/Y, which are limited to 10..1000.
-            If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
-                e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
-            End If
+        End If
+        ' 100 percent on both axes leaves the page unscaled. The values come from
+        ' NumericUpDownX/Y, which are limited to 10..1000.
+        If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
+            e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
+        End If
 
-            ' Applied after the scale, so the offset is scaled with the page. At DruckProzentX
-            ' 200, a DruckJustierungX of 10 moves the content 20 units. A value of 0 on both axes
-            ' means no shift.
-            If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
-                e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
-            End If
+        ' Applied after the scale, so the offset is scaled with the page. At DruckProzentX
+        ' 200, a DruckJustierungX of 10 moves the content 20 units. A value of 0 on both axes
+        ' means no shift.
+        If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
+            e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
         End If
         prg.monat = page
         prg.wochendruckTag = 0
@@ -666,13 +672,13 @@ Public Class FrmDruck
             Catch ex As Exception
                 sf.fehlerLog("getdc - " + ex.Message)
             End Try
-            If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
-                e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
-            End If
+        End If
+        If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
+            e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
+        End If
 
-            If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
-                e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
-            End If
+        If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
+            e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
         End If
         ' One member per page. The order is month-major: for members A and B and months 3..4 the
         ' pages are A/3, B/3, A/4, B/4.
@@ -750,13 +756,13 @@ Public Class FrmDruck
             Catch ex As Exception
                 sf.fehlerLog("getdc - " + ex.Message)
             End Try
-            If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
-                e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
-            End If
+        End If
+        If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
+            e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
+        End If
 
-            If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
-                e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
-            End If
+        If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
+            e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
         End If
         ' Point ratings are always printed as a team, since RadioButtonPunkte disables the staff
         ' choice. Forcing False here makes only the month range and continuations decide paging.
@@ -818,13 +824,13 @@ Public Class FrmDruck
             Catch ex As Exception
                 sf.fehlerLog("getdc - " + ex.Message)
             End Try
-            If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
-                e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
-            End If
+        End If
+        If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
+            e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
+        End If
 
-            If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
-                e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
-            End If
+        If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
+            e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
         End If
         ' Staff mode applies while members are queued, and team mode otherwise. The mode is
         ' decided only on a fresh page, so a continuation page keeps the mode of the page it
@@ -1001,13 +1007,13 @@ Public Class FrmDruck
             Catch ex As Exception
                 sf.fehlerLog("getdc - " + ex.Message)
             End Try
-            If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
-                e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
-            End If
+        End If
+        If My.Settings.DruckProzentX <> 100 Or My.Settings.DruckProzentY <> 100 Then
+            e.Graphics.ScaleTransform(My.Settings.DruckProzentX / 100, My.Settings.DruckProzentY / 100)
+        End If
 
-            If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
-                e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
-            End If
+        If My.Settings.DruckJustierungX <> 0 Or My.Settings.DruckJustierungY <> 0 Then
+            e.Graphics.TranslateTransform(My.Settings.DruckJustierungX, My.Settings.DruckJustierungY)
         End If
         drucken = True
         ' This handler uses its own document's bounds, unlike the other handlers, which use
