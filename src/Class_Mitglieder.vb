@@ -68,7 +68,7 @@ Public Class Class_Mitglieder
     Public Shared druckQueue As New Queue(Of String)
     ''' <summary>
     ''' Shared by all instances, so each berechneStatistik call overwrites it for every employee.
-    ''' Rows 0 to 13 and columns 0 to 100; what a column means depends on which overload filled it.
+    ''' Rows 0 to 13 and columns 0 to 100; both overloads fill them in the same column layout.
     ''' </summary>
     Public Shared statistik(13, 100) As Single    '0= MA, 1-12 Monate, 13 = Gesamt
 #End Region
@@ -713,8 +713,9 @@ Public Class Class_Mitglieder
                 ' Rows 1 to 12 are calendar months, row 13 sums the year and row 0 holds group
                 ' entitlement values. Columns in this overload: 1 leave days, 2 sick, 3 trip, 4
                 ' training, 5 overtime days, 6 flexi days, 7–16 Schicht1–10, 17–25 Sonstiges1–9, 26
-                ' Sonstiges10 and higher, 27 time-account minutes, 28 overtime minutes, 29 day
-                ' points: the layout of the single-employee overload, which paintStatistik reads.
+                ' Sonstiges10 to 40, 27 time-account minutes, 28 overtime minutes, 29 day points:
+                ' the layout of the single-employee overload, which paintStatistik reads; 60–69
+                ' Sonstiges41–50 are counted only here.
                 For Each p In ModInit.malist
                     With p
                         .berechneZeiten(p)
@@ -979,45 +980,45 @@ Public Class Class_Mitglieder
                                             statistik(monat, 26) += 1
 
                                         Case "Sonstiges41"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 60) += 1
+                                            statistik(monat, 60) += 1
 
                                         Case "Sonstiges42"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 61) += 1
+                                            statistik(monat, 61) += 1
 
                                         Case "Sonstiges43"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 62) += 1
+                                            statistik(monat, 62) += 1
 
                                         Case "Sonstiges44"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 63) += 1
+                                            statistik(monat, 63) += 1
 
                                         Case "Sonstiges45"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 64) += 1
+                                            statistik(monat, 64) += 1
 
                                         Case "Sonstiges46"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 65) += 1
+                                            statistik(monat, 65) += 1
 
                                         Case "Sonstiges47"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 66) += 1
+                                            statistik(monat, 66) += 1
 
 
                                         Case "Sonstiges48"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 67) += 1
+                                            statistik(monat, 67) += 1
 
                                         Case "Sonstiges49"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 68) += 1
+                                            statistik(monat, 68) += 1
 
                                         Case "Sonstiges50"
-                                            statistik(13, 26) += 1
-                                            statistik(monat, 26) += 1
+                                            statistik(13, 69) += 1
+                                            statistik(monat, 69) += 1
 
 
                                     End Select
@@ -1074,8 +1075,8 @@ Public Class Class_Mitglieder
         Try
 
 
-            ' Only columns 0 to 50 are cleared; higher columns keep whatever the team overload
-            ' left there.
+            ' Only columns 0 to 50 are cleared; columns 60 to 69 (Sonstiges41–50) keep what the
+            ' team overload left there.
             For ix = 0 To 50
                 For iy = 0 To 13
                     statistik(iy, ix) = 0

@@ -72,8 +72,8 @@ Public Class FormMail
                     ' The PDF is not built here; only a file already in the temp folder is used.
                     ' If it is missing, a message is shown and the mail still goes out without
                     ' attachment, since Pfad stays empty.
-                    If File.Exists(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")) Then
-                        Pfad = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf")
+                    If File.Exists(My.Computer.FileSystem.SpecialDirectories.Temp & "\" & "DravaVik.pdf") Then
+                        Pfad = My.Computer.FileSystem.SpecialDirectories.Temp & "\" & "DravaVik.pdf"
                         ' Grows prg.tempDateien by one and puts the PDF path in the new last slot.
                         ' Every send with attachment adds the same path again.
                         ReDim Preserve prg.tempDateien(prg.tempDateien.Length)

@@ -12,7 +12,8 @@ Public Class FrmNotizen
     End Sub
 
     Private Sub ButtonOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOk.Click
-        ' Without right 29 the box started empty, so what was added there goes on top of the kept notes.
+        ' Without right 29 the box started empty, so what was added there goes on top of the kept
+        ' notes.
         notiz = TextBoxNotiz.Text & If(Rechte(user, 29) = 1, "", notiz)
         If Len(notiz) > 28000 Then
             notiz = Microsoft.VisualBasic.Right(notiz, 28000)

@@ -18,9 +18,8 @@ Public Class OutlookApplication
 End Class
 
 Public Class OutlookNameSpace
-    Public Function GetDefaultFolder(ByVal folder As Integer) As Object
-        Return Nothing
-    End Function
+    Public Sub GetDefaultFolder(ByVal folder As Integer)
+    End Sub
 End Class
 
 Public Class OutlookMailItem
@@ -55,21 +54,18 @@ End Class
 Public Class OutlookRecipients
     Friend ReadOnly Liste As New List(Of String)
 
-    Public Function Add(ByVal name As String) As String
+    Public Sub Add(ByVal name As String)
         Liste.Add(name)
-        Return name
-    End Function
+    End Sub
 
-    Public Function ResolveAll() As Boolean
-        Return True
-    End Function
+    Public Sub ResolveAll()
+    End Sub
 End Class
 
 Public Class OutlookAttachments
     Friend ReadOnly Liste As New List(Of String)
 
-    Public Function Add(ByVal pfad As String) As String
+    Public Sub Add(ByVal pfad As String)
         Liste.Add(pfad)
-        Return pfad
-    End Function
+    End Sub
 End Class
