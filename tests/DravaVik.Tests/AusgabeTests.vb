@@ -1,5 +1,4 @@
-' Druck, Export und Mail. Die Speichern-Dialoge der Exporte bestätigt ein Timer mit ihrem
-' Standardknopf, wie ein Benutzer, der den vorgeschlagenen Namen übernimmt.
+' Druck, Export und Mail; Dialoge bestätigt ein Timer mit ihrem Standardknopf (Bestaetigen).
 Public Class AusgabeTests
 
     Private Shared Function Plan() As FrmMain
@@ -18,22 +17,6 @@ Public Class AusgabeTests
         Return DravaVik.My.MyProject.Forms.FrmMain
     End Function
 
-    Private Shared Sub MitDialogBestaetigung(handler As Action)
-        Dim timer As New Timer With {.Interval = 1500}
-        AddHandler timer.Tick, Sub()
-                                   timer.Stop()
-                                   Dim dialog = Application.OpenForms(Application.OpenForms.Count - 1)
-                                   dialog.AcceptButton.PerformClick()
-                               End Sub
-        timer.Start()
-        handler()
-        timer.Dispose()
-    End Sub
-
-    Private Shared Sub Aufruf(frm As Object, methode As String)
-        frm.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub CsvExportSchreibtKopfUndEineZeileJeMitarbeiterUndTag()
         Dim frm = Plan()
@@ -42,11 +25,10 @@ Public Class AusgabeTests
         Dim datei = IO.Path.Combine(ordner, "export.csv")
         If IO.File.Exists(datei) Then IO.File.Delete(datei)
         ModInit.prg.dateiSelect = IO.Path.Combine(ordner, "export.sfdpl")
-        MitDialogBestaetigung(Sub() Aufruf(frm, "ExportAlsExcelCSVToolStripMenuItem_Click"))
+        MitDialog(Bestaetigen, Sub() Aufruf(frm, "ExportAlsExcelCSVToolStripMenuItem_Click"))
         Dim zeilen = IO.File.ReadAllLines(IO.Directory.GetFiles(ordner)(0), Text.Encoding.Default).Where(Function(z) z <> "").ToArray()
         Assert.StartsWith("Name;Datum;Wochentag;Eintrag;Bemerkung;", zeilen(0))
         Assert.Equal(1 + 2 * 365, zeilen.Length)
-        Assert.Contains("Anna;3.1.2025;", zeilen.First(Function(z) z.StartsWith("Anna;3.1.2025;")))
         Assert.Equal("Urlaub", zeilen.First(Function(z) z.StartsWith("Anna;3.1.2025;")).Split(";"c)(3))
         Assert.Equal("Arzt", zeilen.First(Function(z) z.StartsWith("Anna;4.1.2025;")).Split(";"c)(4))
         Dim ben = zeilen.First(Function(z) z.StartsWith("Ben;10.2.2025;")).Split(";"c)
@@ -57,11 +39,7 @@ Public Class AusgabeTests
     <Fact>
     Public Sub BildexportSchreibtJpegInSeitengroesse()
         Dim frm = Plan()
-        DravaVik.My.MySettings.Default.AnzeigeMitarbeiter = False
-        ModInit.teamSel = ModInit.teams("Alle Mitarbeiter")
-        ModInit.teamSel.Mitarbeiter.Clear()
-        ModInit.teamSel.Mitarbeiter.AddRange({"Anna", "Ben"})
-        Class_Mitglieder.createMalist()
+        TeamAnzeigen("Anna", "Ben")
         ModInit.prg.Anzeige = ClassProgramm.MyAnzeige.Dienstplan
         ModInit.seite.randoben = 10
         ModInit.h_termin = 8
@@ -69,7 +47,7 @@ Public Class AusgabeTests
         IO.Directory.CreateDirectory(ModInit.sf.PfadEigeneDateien)
         Dim datei = IO.Path.Combine(ModInit.sf.PfadEigeneDateien, "DravaRa.jpg")
         If IO.File.Exists(datei) Then IO.File.Delete(datei)
-        MitDialogBestaetigung(Sub() Aufruf(frm, "ExportAlsBilddateiToolStripMenuItem_Click"))
+        MitDialog(Bestaetigen, Sub() Aufruf(frm, "ExportAlsBilddateiToolStripMenuItem_Click"))
         ' 296 mm breit, 10 + 100 + 2 * 8 mm hoch, bei 150 dpi.
         Using bild = Image.FromFile(datei)
             Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, bild.RawFormat.Guid)
@@ -78,25 +56,42 @@ Public Class AusgabeTests
     End Sub
 
     <Fact>
-    Public Sub DruckvorschauEinesZweimonatsplansHatZweiSeiten()
+    Public Sub DruckUndVorschauLoeschenMarkierungenUndSkalierenEinmal()
         Plan()
-        DravaVik.My.MySettings.Default.AnzeigeMitarbeiter = False
-        ModInit.teamSel = ModInit.teams("Alle Mitarbeiter")
-        ModInit.teamSel.Mitarbeiter.Clear()
-        ModInit.teamSel.Mitarbeiter.AddRange({"Anna", "Ben"})
-        Class_Mitglieder.createMalist()
+        ModInit.ma("Anna").tag(3, 1, 0) = "markiert"
+        TeamAnzeigen("Anna", "Ben")
+        ModInit.prg.monat = 1
         Dim frm As New FrmDruck
+        Aufruf(frm, "FrmDruck_Load")
         frm.RadioButtonDienstplan.Checked = True
         frm.RadioButtonMonat.Checked = True
-        frm.NumericUpDownVon.Value = 1
         frm.NumericUpDownBis.Value = 2
-        ModInit.page = 1
-        ModInit.prg.druckVorschau = True
+        DravaVik.My.MySettings.Default.DruckProzentX = 50
+        DravaVik.My.MySettings.Default.DruckJustierungX = 20
+        ' Ohne Drucker: auch der bestätigte Druckdialog druckt in eine Vorschau.
         Dim vorschau As New Printing.PreviewPrintController
         frm.PrintDocumentDienstplan.PrintController = vorschau
-        frm.PrintDocumentDienstplan.Print()
-        ModInit.prg.druckVorschau = False
+        Dim matrizen As New List(Of Single())
+        AddHandler frm.PrintDocumentDienstplan.PrintPage, Sub(s, e) matrizen.Add(e.Graphics.Transform.Elements)
+        Try
+            MitDialog(Bestaetigen, Sub() Aufruf(frm, "ButtonDrucken_Click"))
+            ModInit.prg.druckVorschau = True
+            frm.PrintDocumentDienstplan.Print()
+        Finally
+            ModInit.prg.druckVorschau = False
+            DravaVik.My.MySettings.Default.DruckProzentX = 100
+            DravaVik.My.MySettings.Default.DruckJustierungX = 0
+        End Try
+        Assert.Equal("", ModInit.ma("Anna").tag(3, 1, 0))
+        Assert.Equal("Urlaub", ModInit.ma("Anna").tag(3, 1))
         Assert.Equal(2, vorschau.GetPreviewPageInfo().Length)
+        ' Je zwei Seiten Papier und Vorschau, jede einmal mit 50 % und 20 mm (auf 10 skaliert);
+        ' die Drehung des Sharewarehinweises lässt die Länge der Spalte.
+        Assert.Equal(4, matrizen.Count)
+        For Each m In matrizen
+            Assert.Equal(0.5, Math.Sqrt(m(0) ^ 2 + m(2) ^ 2), 4)
+            Assert.Equal(10.0F, m(4))
+        Next
     End Sub
 
     Private Shared Function MailFormular(anhang As String) As FormMail
@@ -146,7 +141,7 @@ Public Class AusgabeTests
                 .MailBenutzer = "plan"
                 .P = "geheim"
             End With
-            MitDialogBestaetigung(Sub() Aufruf(frm, "ButtonSenden_Click_1"))
+            MitDialog(Bestaetigen, Sub() Aufruf(frm, "ButtonSenden_Click_1"))
         Finally
             listener.Stop()
             Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
@@ -160,7 +155,7 @@ Public Class AusgabeTests
         Environment.SetEnvironmentVariable("DRAVAVIK_OUTLOOK_DIR", ordner)
         Dim frm = MailFormular("PDF-Inhalt Outlook")
         DravaVik.My.MySettings.Default.MailIstOutlook = True
-        MitDialogBestaetigung(Sub() Aufruf(frm, "ButtonSenden_Click_1"))
+        MitDialog(Bestaetigen, Sub() Aufruf(frm, "ButtonSenden_Click_1"))
         DravaVik.My.MySettings.Default.MailIstOutlook = False
         PruefeMail(Eml(ordner), "PDF-Inhalt Outlook")
     End Sub

@@ -1,8 +1,9 @@
 Public Class DatenTests
 
-    Private Shared Sub Aufruf(frm As Object, methode As String)
-        frm.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
-    End Sub
+    ' Der Feiertag dieses Namens unter 1 bis feiertag_ende; fehlt er, scheitert der Test.
+    Private Shared Function Feiertag(name As String) As ClassFeiertage
+        Return Enumerable.Range(1, ModInit.feiertag_ende).Select(Function(i) ModInit.feiertag(i)).Single(Function(f) f.name = name)
+    End Function
 
     <Fact>
     Public Sub OptionenZweimalGeoeffnetListenJedenEintragEinmal()
@@ -17,15 +18,73 @@ Public Class DatenTests
         Assert.Equal(frm.ComboBoxSchicht.Items.Count + 1, frm.ComboBoxAutoEintrag.Items.Count)
     End Sub
 
-    <Fact>
-    Public Sub BrandenburgSchaltetPfingstsonntagEin()
+    ' Ein gespeicherter Plan mit Anna, dessen Datei nach dem Öffnen gewählt ist.
+    Private Shared Function OffenerPlan(exklusiv As Boolean) As String
         Programm.Start()
-        Dim frm As New FrmFeiertage
-        frm.ComboBoxLänder.SelectedItem = "Brandenburg"
-        For i = 1 To ModInit.feiertag_ende
-            If ModInit.feiertag(i).name = "Pfingstsonntag" Or ModInit.feiertag(i).name = "Ostersonntag" Then Assert.Equal(1, ModInit.feiertag(i).enable)
-            If ModInit.feiertag(i).name = "Fronleichnam" Then Assert.Equal(0, ModInit.feiertag(i).enable)
+        ModInit.ma.Clear()
+        Class_Mitglieder.AddMitarbeiter("Anna")
+        ModInit.prg.exclusiv = exklusiv
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "offen.sfdpl")
+        IO.File.Delete(IO.Path.ChangeExtension(datei, "lock"))
+        ModDaten.daten_speichern(datei, True)
+        ModDaten.daten_laden(datei, False)
+        Return datei
+    End Function
+
+    <Fact>
+    Public Sub FalscheDateiLaesstDenOffenenPlanGewaehlt()
+        Dim plan = OffenerPlan(False)
+        Dim text = IO.Path.Combine(IO.Path.GetTempPath(), "text.sfdpl")
+        IO.File.WriteAllText(text, "Dies ist eine Textdatei und kein Dienstplan, auch wenn ihr Name so endet.")
+        MitDialog(Sub(f) f.Close(), Sub() ModDaten.daten_laden(text, False))
+        Assert.Equal(plan, ModInit.prg.dateiSelect)
+        IO.File.Delete(plan)
+        Aufruf(DravaVik.My.MyProject.Forms.FrmMain, "ToolStripMenuItemSpeichern_Click")
+        Assert.True(IO.File.Exists(plan))
+        Assert.StartsWith("Dies ist eine Textdatei", IO.File.ReadAllText(text))
+    End Sub
+
+    <Fact>
+    Public Sub FreigegebeneSperreLaesstDieSperreEinesAnderenStehen()
+        Dim plan = OffenerPlan(True)
+        Dim sperre = IO.Path.ChangeExtension(plan, "lock")
+        Assert.True(IO.File.Exists(sperre))
+        Aufruf(DravaVik.My.MyProject.Forms.FrmMain, "SpeichernUndFreigebenToolStripMenuItem_Click")
+        Assert.False(IO.File.Exists(sperre))
+        IO.File.WriteAllText(sperre, "ANDERER-PC" & vbCrLf)
+        ' Der Plan öffnet nur lesend, mit der Meldung des Programms.
+        MitDialog(Sub(f) f.Close(), Sub() ModDaten.daten_laden(plan, False))
+        ModInit.prg.exclusiv = False
+        Assert.Equal("ANDERER-PC", IO.File.ReadAllLines(sperre)(0))
+    End Sub
+
+    <Fact>
+    Public Sub LaenderUndEigeneFeiertageBleibenNachDemLaden()
+        Programm.Start()
+        ModInit.prg.jahr = 2025
+        For i = 25 To ModInit.feiertag.GetUpperBound(0)   ' nur die 24 eingebauten
+            ModInit.feiertag(i) = New ClassFeiertage
         Next
+        ModInit.feiertag_ende = 24
+        Dim plan = OffenerPlan(False)
+        Dim frm As New FrmFeiertage
+        Aufruf(frm, "FormFeiertage_Load")
+        Dim aktiv = Function(namen As String()) namen.Select(Function(n) Feiertag(n).enable).ToArray()
+        frm.ComboBoxLänder.SelectedItem = "Brandenburg"
+        Assert.Equal({1.0F, 1.0F, 0.0F}, aktiv({"Pfingstsonntag", "Ostersonntag", "Fronleichnam"}))
+        frm.ComboBoxLänder.SelectedItem = "Berlin"
+        Dim neu = Sub(name As String, tag As Date)
+                      frm.TextBoxBezeichnung.Text = name
+                      frm.MonthCalendar1.SetDate(tag)
+                      Aufruf(frm, "ButtonNeu_Click")
+                  End Sub
+        neu("Betriebsfest", #12/14/2025#)
+        ModDaten.daten_speichern(plan, True)
+        ModDaten.daten_laden(plan, False)
+        Assert.Equal({1.0F, 0.0F, 0.0F, 1.0F}, aktiv({"Int. Frauentag", "Weltkindertag", "Reformationstag", "Betriebsfest"}))
+        neu("Inventur", #11/20/2025#)
+        Assert.True(ModInit.prg.IsFeiertag(2025, 12, 14))
+        Assert.True(ModInit.prg.IsFeiertag(2025, 11, 20))
     End Sub
 
     <Fact>
@@ -38,7 +97,6 @@ Public Class DatenTests
     <Fact>
     Public Sub SpeichernUndLadenBringtJedenWertZurueck()
         Programm.Start()
-        DravaVik.My.MySettings.Default.FrageExclusiv = True
         ModInit.ma.Clear()
         ModInit.teams.Clear()
         ClassTeam.AddTeam("Alle Mitarbeiter")

@@ -13,8 +13,38 @@ Public Module Programm
             ModInit.x_screen = 96 / 25.4
             ModInit.y_screen = 96 / 25.4
             ModInit.main()
+            ' Die Frage nach dem exklusiven Dateizugriff beim Öffnen ist schon beantwortet.
+            DravaVik.My.MySettings.Default.FrageExclusiv = True
             gestartet = True
         End If
         ModInit.user = 0
     End Sub
+
+    ' Ruft einen Ereignis-Handler des Formulars auf, wie ein Klick es täte.
+    Public Sub Aufruf(frm As Object, methode As String)
+        frm.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
+    End Sub
+
+    ' Wählt das Team aus diesen Mitarbeitern, wie die Teamansicht.
+    Public Sub TeamAnzeigen(ParamArray namen() As String)
+        DravaVik.My.MySettings.Default.AnzeigeMitarbeiter = False
+        ModInit.teamSel = ModInit.teams("Alle Mitarbeiter")
+        ModInit.teamSel.Mitarbeiter.Clear()
+        ModInit.teamSel.Mitarbeiter.AddRange(namen)
+        Class_Mitglieder.createMalist()
+    End Sub
+
+    ' Führt den Handler aus; jeder modale Dialog darin bekommt von einem Timer die Antwort.
+    Public Sub MitDialog(antwort As Action(Of Form), handler As Action)
+        Dim timer As New Timer With {.Interval = 700}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms(Application.OpenForms.Count - 1)
+                                   If dialog.Modal Then antwort(dialog)
+                               End Sub
+        timer.Start()
+        handler()
+        timer.Dispose()
+    End Sub
+
+    Public ReadOnly Bestaetigen As Action(Of Form) = Sub(dialog) dialog.AcceptButton.PerformClick()
 End Module

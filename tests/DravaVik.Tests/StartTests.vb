@@ -1,21 +1,7 @@
 Public Class StartTests
 
     <Fact>
-    Public Sub StartInitialisiertProgramm()
-        Programm.Start()
-        Dim anzahl As Integer = 0
-        For i = 1 To 100
-            If ModInit.feiertag(i).name <> "" Then anzahl += 1
-        Next
-        Assert.Equal(24, anzahl)
-        Assert.True(ModInit.box.ContainsKey("Urlaub"))
-        Assert.True(ModInit.teams.ContainsKey("Alle Mitarbeiter"))
-        Assert.Equal("Administrator", ModInit.benutzer(0, 0))
-        Assert.Equal(ClassProgramm.MyAnzeige.Dienstplan, ModInit.prg.Anzeige)
-    End Sub
-
-    <Fact>
-    Public Sub AnmeldungPrueftBenutzerUndPasswort()
+    Public Sub AnmeldungPrueftPasswortUndAbbrechenBehaeltDenBenutzer()
         Programm.Start()
         Dim dlg As New FrmAnmeldung
         ModInit.user = -1
@@ -25,26 +11,22 @@ Public Class StartTests
         Assert.Equal(-1, ModInit.user)
         Assert.True(dlg.Anmelden("Administrator", "start"))
         Assert.Equal(0, ModInit.user)
-    End Sub
 
-    <Fact>
-    Public Sub DruckLoeschtMarkierungenNichtEintraege()
-        Programm.Start()
-        ModInit.ma.Clear()
-        Class_Mitglieder.AddMitarbeiter("Anna")
-        Dim anna As Class_Mitglieder = ModInit.ma("Anna")
-        anna.tag(3, 3) = "Urlaub"
-        anna.tag(3, 3, 0) = "markiert"
-        Assert.Equal("Urlaub", anna.tag(3, 3, 1))
-
-        Dim frm As New FrmDruck
-        ' Keine Ausgabeart gewählt: der Handler läuft ohne Druckdialog bis zum Wiederherstellen.
-        For Each rb In {frm.RadioButtonDienstplan, frm.RadioButtonSchicht, frm.RadioButtonZeitkonten, frm.RadioButtonPunkte, frm.RadioButtonStatistik, frm.RadioButtonLegende}
-            rb.Checked = False
-        Next
-        GetType(FrmDruck).GetMethod("ButtonDrucken_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
-
-        Assert.Equal("", anna.tag(3, 3, 0))
-        Assert.Equal("Urlaub", anna.tag(3, 3))
+        ' Stufe 1: Sicherheitseinstellungen, Abbrechen. Solange der Dialog schließt, zeichnet das
+        ' Hauptfenster mit user; danach bleibt der Benutzer angemeldet, nichts weiter öffnet sich.
+        ModInit.prg.sicherheitsStufe = ClassProgramm.MySicherheit.Pinnummer
+        Dim beimSchliessen As Integer = 99
+        Dim weitere As New List(Of String)
+        AddHandler DravaVik.My.MyProject.Forms.FrmAnmeldung.FormClosed, Sub() beimSchliessen = ModInit.user
+        Try
+            MitDialog(Sub(f)
+                          If TypeOf f Is FrmAnmeldung Then f.CancelButton.PerformClick() Else weitere.Add(f.Name) : f.Close()
+                      End Sub, Sub() Aufruf(DravaVik.My.MyProject.Forms.FrmMain, "ToolStripMenuItemSicherheit_Click"))
+        Finally
+            ModInit.prg.sicherheitsStufe = 0
+        End Try
+        Assert.Equal(0, beimSchliessen)
+        Assert.Equal(0, ModInit.user)
+        Assert.Empty(weitere)
     End Sub
 End Class

@@ -4,6 +4,7 @@ Public Class ZeitkontoTests
     Private Shared Function Team() As Class_Mitglieder
         Programm.Start()
         ModInit.ma.Clear()
+        ModInit.maSel = Nothing   ' im Hauptfenster ist niemand gewählt
         ModInit.prg.jahr = 2025
         ModInit.prg.monatStart = 1
         For Each name In {"Anna", "Ben", "Cara"}
@@ -34,6 +35,30 @@ Public Class ZeitkontoTests
         Return anna
     End Function
 
+    ' Datei > Neues Jahr 2026 ab Januar, Teams und Einstellungen übernommen.
+    Private Shared Sub NeuesJahr()
+        Dim frm As New FrmEinstellungen
+        frm.CheckBoxTeams.Checked = True
+        frm.CheckBoxÜbernehmen.Checked = True
+        frm.ComboBoxMonat.SelectedIndex = 0
+        frm.ComboBoxJahr.Items.Add(2026)
+        frm.ComboBoxJahr.SelectedIndex = 0
+        Aufruf(frm, "Button1_Click")
+    End Sub
+
+    ' Dora kommt wie im Mitarbeiterdialog dazu (Neu, Name, OK); Urlaub am 3.3., Krank am 4.3.
+    Private Shared Function NeuImDialog() As Class_Mitglieder
+        Dim frm As New FrmMitglieder
+        Aufruf(frm, "FrmMitglieder_Load")
+        MitDialog(Sub(f)
+                      CType(f, FrmMsg).TextBoxEingabe.Text = "Dora"
+                      CType(f, FrmMsg).ButtonOk.PerformClick()
+                  End Sub, Sub() Aufruf(frm, "ButtonNewMitglied_Click"))
+        NeuImDialog = ModInit.ma("Dora")
+        NeuImDialog.tag(3, 3) = "Urlaub"
+        NeuImDialog.tag(4, 3) = "Krank"
+    End Function
+
     <Fact>
     Public Sub ZeitkontoUndUrlaubDesMonats()
         Dim anna = Team()
@@ -53,20 +78,18 @@ Public Class ZeitkontoTests
     <Fact>
     Public Sub TeamStatistikInDenSpaltenDerAnzeige()
         Team()
-        ModInit.teamSel = ModInit.teams("Alle Mitarbeiter")
-        ModInit.teamSel.Mitarbeiter.Clear()
-        ModInit.teamSel.Mitarbeiter.AddRange({"Anna", "Ben", "Cara"})
-        DravaVik.My.MySettings.Default.AnzeigeMitarbeiter = False
-        Class_Mitglieder.createMalist()
+        NeuImDialog()
+        TeamAnzeigen("Anna", "Ben", "Cara", "Dora")
         ModInit.mitglied(0).berechneStatistik()
         Dim st = Class_Mitglieder.statistik
         Assert.Equal(5.0F, st(3, 7))      ' Schicht1
         Assert.Equal(0.0F, st(3, 10))     ' Schicht4
         Assert.Equal(1.0F, st(3, 17))     ' Sonstiges1
-        Assert.Equal(2.0F, st(3, 1))      ' Urlaub
+        Assert.Equal(3.0F, st(3, 1))      ' Urlaub: Anna 2, Dora 1
+        Assert.Equal(1.0F, st(3, 2))      ' Krank
         Assert.Equal(-360.0F, st(3, 27))  ' Minuten im März
         Assert.Equal(-270.0F, st(13, 27)) ' Zeitkonto mit Übertrag
-        Assert.Equal(3.0F, st(3, 29))     ' Punkte
+        Assert.Equal(5.0F, st(3, 29))     ' Punkte: Anna 2 + 1, Dora 2 mit "Punkte 1"
     End Sub
 
     <Fact>
@@ -74,17 +97,14 @@ Public Class ZeitkontoTests
         Dim anna = Team()
         anna.tag(6, 3) = ""
         anna.tag(7, 3) = "Gleittag"   ' Freitag 2025, Samstag 2026
-        Dim frm As New FrmEinstellungen
-        frm.CheckBoxTeams.Checked = True
-        frm.CheckBoxÜbernehmen.Checked = True
-        frm.ComboBoxMonat.SelectedIndex = 0
-        frm.ComboBoxJahr.Items.Add(2026)
-        frm.ComboBoxJahr.SelectedIndex = 0
-        GetType(FrmEinstellungen).GetMethod("Button1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
+        Dim dora = NeuImDialog()
+        NeuesJahr()
         Assert.Equal(2026, ModInit.prg.jahr)
         Assert.Equal(-270.0F, anna.RestZeitkonto)
         Assert.Equal(30.0F, anna.resturlaub)
         Assert.Equal("", anna.tag(7, 3))
+        Assert.Equal(dora.urlaubstage - 1, dora.resturlaub)
+        Assert.Equal(2.0F, dora.punkte)
     End Sub
 
     <Fact>
@@ -93,7 +113,7 @@ Public Class ZeitkontoTests
         anna.RestZeitkonto = -135
         anna.ArbeitszeitMonat(3) = New TimeSpan(161, 30, 0)
         Dim frm As New FrmMitglieder
-        GetType(FrmMitglieder).GetMethod("FrmMitglieder_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
+        Aufruf(frm, "FrmMitglieder_Load")
         frm.ListBoxMitarbeiter.SelectedItem = "Anna"
         Assert.Same(anna, ModInit.maSel)
         Assert.Equal(-2D, frm.NumericUpDownRestZeitStd.Value)
