@@ -1340,7 +1340,6 @@ Partial Class FormOptionen
         'FontDialog1
         '
         Me.FontDialog1.AllowScriptChange = False
-        Me.FontDialog1.MinSize = 8
         Me.FontDialog1.ShowEffects = False
         '
         'ButtonÜbernehmen
