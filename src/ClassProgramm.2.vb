@@ -102,12 +102,15 @@ Public Class ClassProgramm
             Else
                 gr.FillRectangle(l, rec)
             End If
+            l.Dispose()
         Else
-            If planen Then
-                gr.FillPolygon(New SolidBrush(col), poi)
-            Else
-                gr.FillRectangle(New SolidBrush(col), rec)
-            End If
+            Using b As New SolidBrush(col)
+                If planen Then
+                    gr.FillPolygon(b, poi)
+                Else
+                    gr.FillRectangle(b, rec)
+                End If
+            End Using
         End If
     End Sub
     Sub ComboFill()
@@ -360,7 +363,7 @@ Public Class ClassProgramm
             If Rechte(user, 2) = 0 Then
                 .ToolStripMenuItemDrucken.Enabled = False
                 .ToolStripButtonDrucken.Enabled = False
-                .ToolStripButtonSchnelldruck.Enabled = True
+                .ToolStripButtonSchnelldruck.Enabled = False
             Else
                 .ToolStripMenuItemDrucken.Enabled = True
                 .ToolStripButtonDrucken.Enabled = True
