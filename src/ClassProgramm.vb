@@ -96,12 +96,15 @@ Public Class ClassProgramm
             Else
                 gr.FillRectangle(lgBr, rec)
             End If
+            lgBr.Dispose()
         Else
-            If planen Then
-                gr.FillPolygon(New SolidBrush(col), ar)
-            Else
-                gr.FillRectangle(New SolidBrush(col), rec)
-            End If
+            Using sBr As New SolidBrush(col)
+                If planen Then
+                    gr.FillPolygon(sBr, ar)
+                Else
+                    gr.FillRectangle(sBr, rec)
+                End If
+            End Using
 
         End If
 
@@ -365,7 +368,7 @@ Public Class ClassProgramm
             If Rechte(user, 2) = 0 Then
                 .ToolStripMenuItemDrucken.Enabled = False
                 .ToolStripButtonDrucken.Enabled = False
-                .ToolStripButtonSchnelldruck.Enabled = True
+                .ToolStripButtonSchnelldruck.Enabled = False
             Else
                 .ToolStripMenuItemDrucken.Enabled = True
                 .ToolStripButtonDrucken.Enabled = True
