@@ -218,14 +218,16 @@ Public Class ClassSFTool
 
             frmMSG.ShowDialog()
         End With
-        Return frmMSG.TextBoxEingabe.Text
+        Dim eingabe As String = frmMSG.TextBoxEingabe.Text
+        frmMSG.Dispose()
+        Return eingabe
     End Function
 
     Public Sub Init()
         Try
             PfadCurrent = CurDir()
             PfadEigeneDateien = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-            PfadTemp = Environment.GetFolderPath(Environment.SpecialFolder.Templates)
+            PfadTemp = IO.Path.GetTempPath()
             PfadProgramm = Application.StartupPath
             PfadEigeneBilder = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
         Catch ex As Exception
@@ -278,20 +280,20 @@ Public Class ClassSFTool
         r = farbe.R + stärke
         If r > 255 Then
             r = 255
-            If r < 0 Then r = 0
         End If
+        If r < 0 Then r = 0
 
         g = farbe.G + stärke
         If g > 255 Then
             g = 255
-            If g < 0 Then g = 0
         End If
+        If g < 0 Then g = 0
 
         b = farbe.B + stärke
         If b > 255 Then
             b = 255
-            If b < 0 Then b = 0
         End If
+        If b < 0 Then b = 0
 
         f = Color.FromArgb(r, g, b)
 
@@ -328,12 +330,15 @@ Public Class ClassSFTool
         Else
             If Reg IsNot Nothing Then
                 Try
-                    Reg.DeleteValue(RegKey, RegValue)
+                    Reg.DeleteValue(RegKey)
                 Catch
                     Return False
+                Finally
+                    Reg.Close()
                 End Try
             End If
         End If
+        Return True
     End Function
 
 #End Region
@@ -358,7 +363,7 @@ Public Class ClassSFTool
 
             ' If there's more than one file, add the files to the attachments 
             Dim m As Integer
-            If anhang.GetUpperBound(0) > 0 Then
+            If anhang.GetUpperBound(0) >= 0 Then
                 For m = 0 To anhang.GetUpperBound(0)
                     If System.IO.File.Exists(anhang(m)) = True Then
                         myAttachments = myItem.Attachments
@@ -426,8 +431,8 @@ Public Class ClassSFTool
     Public Shared Sub MailSendenEasy(ByVal nach As String, ByVal Betreff As String, ByVal Text As String)
         Try
             Dim start As New System.Diagnostics.ProcessStartInfo("mailto:" & nach & _
-                                                                 "?subject=" & Betreff & _
-                                                                 "&body=" & Text)
+                                                                 "?subject=" & Uri.EscapeDataString(Betreff) & _
+                                                                 "&body=" & Uri.EscapeDataString(Text))
             System.Diagnostics.Process.Start(start)
         Catch
         End Try
@@ -505,7 +510,7 @@ Public Class ClassSFTool
         Return ganz
     End Function
     Public Function pixelInMillimeter(ByVal pixel As Single, ByVal dpi As Single) As Double
-        Return (pixel * dpi) / 25.4
+        Return (pixel / dpi) * 25.4
     End Function
 #End Region
 
