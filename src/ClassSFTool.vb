@@ -191,14 +191,16 @@ Public Class ClassSFTool
                 form.ShowDialog()
             End With
         End With
-        Return form.TextBoxEingabe.Text
+        Dim eingabe As String = form.TextBoxEingabe.Text
+        form.Dispose()
+        Return eingabe
     End Function
 
     Public Sub Init()
         Try
             PfadCurrent = CurDir()
             PfadEigeneDateien = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-            PfadTemp = Environment.GetFolderPath(Environment.SpecialFolder.Templates)
+            PfadTemp = IO.Path.GetTempPath()
             PfadProgramm = Application.StartupPath
             PfadEigeneBilder = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
         Catch ex As Exception
@@ -298,12 +300,15 @@ Public Class ClassSFTool
         Else
             Try
                 If Not RegnewVal Is Nothing Then
-                    RegnewVal.DeleteValue(RegKey, RegValue)
+                    RegnewVal.DeleteValue(RegKey)
                 End If
             Catch
                 Return False
+            Finally
+                RegnewVal.Close()
             End Try
         End If
+        Return True
     End Function
 
 #End Region
@@ -366,7 +371,7 @@ Public Class ClassSFTool
 
     Public Shared Sub MailSendenEasy(ByVal nach As String, ByVal Betreff As String, ByVal Text As String)
         Try
-            System.Diagnostics.Process.Start("mailto:" & nach & "?subject=" & Betreff & "&body=" & Text)
+            System.Diagnostics.Process.Start("mailto:" & nach & "?subject=" & Uri.EscapeDataString(Betreff) & "&body=" & Uri.EscapeDataString(Text))
         Catch
         End Try
     End Sub
@@ -441,7 +446,7 @@ Public Class ClassSFTool
     End Function
 
     Public Function pixelInMillimeter(ByVal pixel As Single, ByVal dpi As Single) As Double
-        Return (pixel * dpi) / 25.4
+        Return (pixel / dpi) * 25.4
     End Function
 
 #End Region
