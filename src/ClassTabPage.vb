@@ -125,6 +125,10 @@ Public Class ClassTabPage
             Dim farbe As New SolidBrush(design.ColorTitelText)
 
             gr.DrawString(textLinks(button), Schrift, farbe, sf.RecToRecF(rec), format)
+            farbe.Dispose()
+            farbe1.Dispose()
+            format.Dispose()
+            backBrushRect.Dispose()
 
         ElseIf TabpageLinksSelect = button Then
             'anwählen
@@ -148,6 +152,10 @@ Public Class ClassTabPage
             Dim farbe As New SolidBrush(design.ColorTitelText)
 
             gr.DrawString(textLinks(button), Schrift, farbe, sf.RecToRecF(rec), format)
+            farbe.Dispose()
+            farbe1.Dispose()
+            format.Dispose()
+            backBrushRect.Dispose()
 
 
         Else
@@ -163,12 +171,16 @@ Public Class ClassTabPage
             format.LineAlignment = StringAlignment.Center
             format.Alignment = StringAlignment.Center
             gr.DrawString(textLinks(button), Schrift, deActiveGradient, sf.RecToRecF(rec), format)
+            deActiveGradient.Dispose()
+            format.Dispose()
+            backBrushRect.Dispose()
 
         End If
 
         ' Uses rec after any shifts above: origin 2,2 for title and selected tabs, 0,0 for greyed
         ' ones.
-        gr.DrawRectangle(System.Drawing.Pens.Black, rec.X, rec.Y, rec.Right - 1, rec.Bottom)
+        gr.DrawRectangle(System.Drawing.Pens.Black, rec.X, rec.Y, rec.Width - rec.X - 1, rec.Height - rec.Y - 1)
+        Schrift.Dispose()
 
 
     End Sub
