@@ -64,7 +64,7 @@ Public Class ClassTeam
     ''' exactly.
     ''' </summary>
     Public Shared Function GetMitarbeiterInTeam(ByVal mitarbeiter As String, ByVal team As String) As Boolean
-        If teams.Count > 0 Then
+        If teams.Count > 0 AndAlso teams.ContainsKey(team) Then
             For Each st As String In teams(team).Mitarbeiter
                 If st = mitarbeiter Then
                     Return True
