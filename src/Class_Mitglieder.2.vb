@@ -380,7 +380,7 @@ Public Class Class_Mitglieder
                     jahr += 1
                 End If
 
-                If maSel.MonatAktiv(monat) Then
+                If .MonatAktiv(monat) Then
 
                     ' Every month runs days 1 to 31. DateSerial rolls a day past the month's end
                     ' into the next month, so day 30 of a 28-day February is looked up as the 2nd
