@@ -91,7 +91,7 @@ Public Class FormInfo
             System.Diagnostics.Process.Start("http://www.firma.example")
 
         Catch ex As Exception
-
+            MessageBox.Show("Fehler beim Öffnen der Internetseite: " & ex.Message)
         End Try
     End Sub
 
