@@ -116,11 +116,11 @@ Public Class FormMail
                         Dim s As String = ""
                         If InStr(stmp, ";") = 0 Then
                             s = stmp
-                            oMsg.Recipients.Add(s)
+                            If s <> "" Then oMsg.Recipients.Add(s)
                             Exit Do
                         Else
                             s = Strings.Left(stmp, InStr(stmp, ";") - 1)
-                            oMsg.Recipients.Add(s)
+                            If s <> "" Then oMsg.Recipients.Add(s)
                             stmp = Strings.Right(stmp, Len(stmp) - InStr(stmp, ";"))
                         End If
                     Loop
@@ -174,15 +174,15 @@ Public Class FormMail
                             ' addresses are added.
                             If i = 1000 Then Exit Do
                             Dim s As String = ""
-                            ' A trailing ";" leaves an empty last entry, and New MailAddress("")
-                            ' throws, so the whole send ends in the error message.
+                            ' A trailing ";" leaves an empty last entry. Empty entries are skipped,
+                            ' because New MailAddress("") throws.
                             If InStr(stmp, ";") = 0 Then
                                 s = stmp
-                                .To.Add(New MailAddress(s))
+                                If s <> "" Then .To.Add(New MailAddress(s))
                                 Exit Do
                             Else
                                 s = Strings.Left(stmp, InStr(stmp, ";") - 1)
-                                .To.Add(New MailAddress(s))
+                                If s <> "" Then .To.Add(New MailAddress(s))
                                 ' Drops everything up to and including the first ";". For "a;bc",
                                 ' InStr is 2 and Len is 4, so Right keeps "bc".
                                 stmp = Strings.Right(stmp, Len(stmp) - InStr(stmp, ";"))
@@ -233,18 +233,23 @@ Public Class FormMail
                 ' Telekom Globalkonto - Einstellungen - Zulassen, E-Mails mit anderer Absenderadresse zu senden
                 ' 1und1 - Dienste - E-Mail - email Adressen - Sendeberechtigung ____@1und1.de erteilen für die Domain email.de
 
-                smtpClient.Send(mail)
+                Try
+                    smtpClient.Send(mail)
+                Finally
+                    mail.Dispose()
+                End Try
 
             End If
         Catch ex As Exception
             Cursor = Cursors.Default
             MessageBox.Show("Fehler beim Senden: " & ex.Message)
+            Return
 
         End Try
 
         Cursor = Cursors.Default
 
-        ' This also runs after an error, so the dialog closes whether or not the mail was sent.
+        ' This runs only after a successful send; after an error the dialog stays open.
         Me.Close()
 
     End Sub
@@ -321,104 +326,110 @@ Public Class FormMail
     End Sub
 
     Private Sub DatumToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatumToolStripMenuItem.Click
-        ' Inserts at the caret without replacing selected text. Assigning Text sets the caret back
-        ' to the start, so a second insert lands at the front. Text set in code is not limited by
+        ' Inserts at the caret without replacing selected text. The caret is then put after the
+        ' inserted token, so a second insert follows the first. Text set in code is not limited by
         ' MaxLength.
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Datum")
+        PlatzhalterEinfügen(TextBoxText, "#Datum")
+    End Sub
+
+    Private Sub PlatzhalterEinfügen(feld As TextBox, token As String)
+        Dim pos As Integer = feld.SelectionStart
+        feld.Text = feld.Text.Insert(pos, token)
+        feld.SelectionStart = pos + token.Length
     End Sub
 
     Private Sub ToolStripMenuItemRechnungsdatum_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemRechnungsdatum.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Rechnungsdatum")
+        PlatzhalterEinfügen(TextBoxText, "#Rechnungsdatum")
     End Sub
 
     Private Sub FälligkeitsdatumToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FälligkeitsdatumToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Fälligkeitsdatum")
+        PlatzhalterEinfügen(TextBoxText, "#Fälligkeitsdatum")
     End Sub
 
     Private Sub RechnungsnummerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RechnungsnummerToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Rechnungsnummer")
+        PlatzhalterEinfügen(TextBoxText, "#Rechnungsnummer")
     End Sub
 
     Private Sub KundennummerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KundennummerToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Kundennummer")
+        PlatzhalterEinfügen(TextBoxText, "#Kundennummer")
     End Sub
 
     Private Sub AnredeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnredeToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Anrede")
+        PlatzhalterEinfügen(TextBoxText, "#Anrede")
     End Sub
 
     Private Sub VornameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VornameToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Vorname")
+        PlatzhalterEinfügen(TextBoxText, "#Vorname")
     End Sub
 
     Private Sub NachnameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NachnameToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Nachname")
+        PlatzhalterEinfügen(TextBoxText, "#Nachname")
     End Sub
 
     Private Sub OffenerBetragToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OffenerBetragToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#offenerBetrag")
+        PlatzhalterEinfügen(TextBoxText, "#offenerBetrag")
     End Sub
 
     Private Sub RechnungsbetragToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RechnungsbetragToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Rechnungsbetrag")
+        PlatzhalterEinfügen(TextBoxText, "#Rechnungsbetrag")
     End Sub
 
     Private Sub MahngebührToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MahngebührToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#Mahngebühr")
+        PlatzhalterEinfügen(TextBoxText, "#Mahngebühr")
     End Sub
 
     Private Sub BetragMitGebührenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BetragMitGebührenToolStripMenuItem.Click
-        TextBoxText.Text = TextBoxText.Text.Insert(TextBoxText.SelectionStart, "#BetragmitGebühr")
+        PlatzhalterEinfügen(TextBoxText, "#BetragmitGebühr")
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
         ' The subject menu inserts the same tokens as the text menu. Note that "#BetragmitGebühr"
         ' is spelt differently from its menu caption.
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Datum")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Datum")
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Rechnungsdatum")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Rechnungsdatum")
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Fälligkeitsdatum")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Fälligkeitsdatum")
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Rechnungsnummer")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Rechnungsnummer")
     End Sub
 
     Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Kundennummer")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Kundennummer")
     End Sub
 
     Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Anrede")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Anrede")
     End Sub
 
     Private Sub ToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem7.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Vorname")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Vorname")
     End Sub
 
     Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Nachname")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Nachname")
     End Sub
 
     Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem9.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#offenerBetrag")
+        PlatzhalterEinfügen(TextBoxBetreff, "#offenerBetrag")
     End Sub
 
     Private Sub ToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem10.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Rechnungsbetrag")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Rechnungsbetrag")
     End Sub
 
     Private Sub ToolStripMenuItem11_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem11.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#Mahngebühr")
+        PlatzhalterEinfügen(TextBoxBetreff, "#Mahngebühr")
     End Sub
 
     Private Sub ToolStripMenuItem12_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem12.Click
-        TextBoxBetreff.Text = TextBoxBetreff.Text.Insert(TextBoxBetreff.SelectionStart, "#BetragmitGebühr")
+        PlatzhalterEinfügen(TextBoxBetreff, "#BetragmitGebühr")
     End Sub
 
     Private Sub TextBoxEmpfänger_TextChanged(sender As Object, e As EventArgs) Handles TextBoxEmpfänger.TextChanged
