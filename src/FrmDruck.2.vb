@@ -410,11 +410,17 @@ Public Class FrmDruck
         Dim merkAnzeige As ClassProgramm.MyAnzeige = prg.Anzeige
         If My.Settings.AnzeigeMitarbeiter = True Then
             ' A new employee is taken from the queue only when druck_neueseite is 0. Otherwise the
-            ' current maSel keeps going on a further sheet. Dequeue on an empty queue throws
-            ' InvalidOperationException, which happens when employee mode is on and nothing is
-            ' selected.
+            ' current maSel keeps going on a further sheet. An empty queue at the start of a run is
+            ' filled again from the list selection. With nothing selected, maSel stays as it is.
             If druck_neueseite = 0 Then
-                maSel = Q.Dequeue
+                If Q.Count = 0 Then
+                    For mitarbeiterSetrings As Integer = 0 To ListBoxMitarbeiter.Items.Count - 1
+                        If ListBoxMitarbeiter.GetSelected(mitarbeiterSetrings) Then
+                            Q.Enqueue(ma.Item(ListBoxMitarbeiter.Items(mitarbeiterSetrings)))
+                        End If
+                    Next
+                End If
+                If Q.Count > 0 Then maSel = Q.Dequeue
                 Class_Mitglieder.createMalist()
             End If
         End If
@@ -900,8 +906,9 @@ Public Class FrmDruck
                 NumericUpDownBis.Maximum = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, 12, 24)).Week
             End If
             ' Both ends start at the week of today's day and month taken in prg.jahr.
-            NumericUpDownBis.Value = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, Today.Month, Today.Day)).Week
-            NumericUpDownVon.Value = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, Today.Month, Today.Day)).Week
+            Dim heuteWoche As Decimal = CDec(ClassSFTool.GetCalendarWeek(New Date(prg.jahr, Today.Month, Math.Min(Today.Day, Date.DaysInMonth(prg.jahr, Today.Month)))).Week)
+            NumericUpDownBis.Value = Math.Min(heuteWoche, NumericUpDownBis.Maximum)
+            NumericUpDownVon.Value = Math.Min(heuteWoche, NumericUpDownVon.Maximum)
         End If
     End Sub
 
