@@ -25,7 +25,7 @@ Public Class FrmEinstellungen
         prg.jahr = ComboBoxJahr.Text
 
 
-        If CheckBoxTeams.Checked = False Then
+        If CheckBoxTeams.Checked = False OrElse CheckBoxÜbernehmen.Checked = False Then
             ma.Clear()
             teams.Clear()
             ClassTeam.AddTeam("Alle Mitarbeiter")
