@@ -140,6 +140,7 @@ Public Class FrmEinstellungen
 
     Private Sub CheckBoxÜbernehmen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxÜbernehmen.CheckedChanged
         If Not Me.CheckBoxÜbernehmen.Checked Then
+            Me.CheckBoxTeams.Checked = False
             Me.CheckBoxTeams.Enabled = False
         Else
             Me.CheckBoxTeams.Enabled = True
