@@ -47,6 +47,7 @@ Partial Public Class FrmMain
         ' Multiplying a millimetre length by it gives screen pixels.
         x_screen = desktop.DpiX / 25.4
         y_screen = desktop.DpiY / 25.4
+        desktop.Dispose()
         main()
 
         ' A window closed while minimized reports a location far off screen at negative
