@@ -49,6 +49,7 @@ Partial Public Class FrmMain
         ' millimetres at 269. At 96 dpi this is about 3.78.
         x_screen = grafics.DpiX / 25.4
         y_screen = grafics.DpiY / 25.4
+        grafics.Dispose()
 
 
         ' main() runs before the menu labels are read from box and before prg is used below, so
