@@ -123,6 +123,7 @@ Partial Public Class FrmMain
                         ' The time dialog opens only if the selected person's current month is
                         ' active.
                         If maSel.get_MonatAktiv(prg.monat) = True Then fz.ShowDialog()
+                        fz.Dispose()
                     End If
 
                 ElseIf prg.Anzeige <> ClassProgramm.MyAnzeige.Schichtplan Then
