@@ -108,6 +108,7 @@ Partial Public Class FrmMain
                     StatusBar1.Refresh()    ' zeigt Mehrfachverbindung
                 End If
             Catch ex As Exception
+                If dateiVergleich > "" Then prg.dateiSelect = dateiVergleich
                 StatusBar1.Refresh()    ' zeigt Mehrfachverbindung
             End Try
             TimerÜberwachung.Enabled = True
