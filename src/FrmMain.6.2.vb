@@ -58,6 +58,7 @@ Partial Public Class FrmMain
                     StatusBar1.Refresh()
                 End If
             Catch ex As Exception
+                If stPufferDateiSelect > "" Then prg.dateiSelect = stPufferDateiSelect
                 StatusBar1.Refresh()
             End Try
             TimerÜberwachung.Enabled = True
