@@ -376,6 +376,7 @@ Partial Public Class FrmMain
             Dim g_schirm As Graphics = System.Drawing.Graphics.FromImage(bmp_schirm)
             Dim DPI_x As Integer = g_schirm.DpiX
             Dim DPI_y As Integer = g_schirm.DpiY
+            g_schirm.Dispose()
             bmp_schirm.Dispose()
 
             Me.Cursor = Cursors.WaitCursor
@@ -383,39 +384,44 @@ Partial Public Class FrmMain
             ' MMinZoll(hoch) * 150 pixels, whatever the resolution reported here.
             Dim bmp_ziel As New Bitmap(sf.MMinZoll(breit) * DPI_x * (DPI_DST / DPI_x), sf.MMinZoll(hoch) * DPI_y * (DPI_DST / DPI_y), Imaging.PixelFormat.Format24bppRgb)
             Dim g_Ziel As Graphics = System.Drawing.Graphics.FromImage(bmp_ziel)
-            g_Ziel.Clear(Color.White)
-            g_Ziel.PageUnit = GraphicsUnit.Millimeter
-            g_Ziel.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAliasGridFit
-            g_Ziel.SmoothingMode = SmoothingMode.HighQuality
-            ' PageUnit Millimeter converts using the bitmap's own resolution. Scaling by DPI_DST /
-            ' DPI_x makes each millimetre span 150 / 25.4 pixels, which matches the bitmap size
-            ' above. Both bitmaps are created the same way, so they report the same resolution.
-            g_Ziel.ScaleTransform(DPI_DST / DPI_x, DPI_DST / DPI_y)
-            SaveFileDialog1.InitialDirectory = sf.PfadEigeneDateien
-            SaveFileDialog1.Filter = "JPEG-Bilddatei (*.jpg)|*.jpg|Bitmap-Bilddatei (*.bmp)|*.bmp"
-            SaveFileDialog1.FilterIndex = 1
-            SaveFileDialog1.RestoreDirectory = True
-            SaveFileDialog1.FileName = "DravaRa"
-            SaveFileDialog1.DefaultExt = "*.jpg"
-            ' The comparison is True for any non-empty name.
-            If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK And SaveFileDialog1.FileName > "" Then
-                ' The format is chosen by the last three characters, ignoring case. Any other
-                ' extension saves no file and shows no message.
-                Dim ext As String = LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 3))
-                If ext = "jpg" Or ext = "bmp" Then
-                    ' The plan is drawn only after a file name is confirmed, so cancelling skips
-                    ' the drawing.
-                    anzeige.paint(g_Ziel, 1)
-                    If ext = "jpg" Then
-                        bmp_ziel.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Jpeg)
-                    ElseIf ext = "bmp" Then
-                        bmp_ziel.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Bmp)
+            Try
+                g_Ziel.Clear(Color.White)
+                g_Ziel.PageUnit = GraphicsUnit.Millimeter
+                g_Ziel.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAliasGridFit
+                g_Ziel.SmoothingMode = SmoothingMode.HighQuality
+                ' PageUnit Millimeter converts using the bitmap's own resolution. Scaling by DPI_DST /
+                ' DPI_x makes each millimetre span 150 / 25.4 pixels, which matches the bitmap size
+                ' above. Both bitmaps are created the same way, so they report the same resolution.
+                g_Ziel.ScaleTransform(DPI_DST / DPI_x, DPI_DST / DPI_y)
+                SaveFileDialog1.InitialDirectory = sf.PfadEigeneDateien
+                SaveFileDialog1.Filter = "JPEG-Bilddatei (*.jpg)|*.jpg|Bitmap-Bilddatei (*.bmp)|*.bmp"
+                SaveFileDialog1.FilterIndex = 1
+                SaveFileDialog1.RestoreDirectory = True
+                SaveFileDialog1.FileName = "DravaRa"
+                SaveFileDialog1.DefaultExt = "*.jpg"
+                ' The comparison is True for any non-empty name.
+                If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK And SaveFileDialog1.FileName > "" Then
+                    ' The format is chosen by the last three characters, ignoring case. Any other
+                    ' extension saves no file and shows no message.
+                    Dim ext As String = LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 3))
+                    If ext = "jpg" Or ext = "bmp" Then
+                        ' The plan is drawn only after a file name is confirmed, so cancelling skips
+                        ' the drawing.
+                        anzeige.paint(g_Ziel, 1)
+                        If ext = "jpg" Then
+                            bmp_ziel.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Jpeg)
+                        ElseIf ext = "bmp" Then
+                            bmp_ziel.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Bmp)
+                        End If
                     End If
                 End If
-            End If
-            Me.Cursor = Cursors.Default
-            bmp_ziel.Dispose()
+            Finally
+                Me.Cursor = Cursors.Default
+                g_Ziel.Dispose()
+                bmp_ziel.Dispose()
+            End Try
         Catch f As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show("Fehler beim Bildexport: " & f.Message)
         End Try
     End Sub
@@ -460,7 +466,7 @@ Partial Public Class FrmMain
                         ' does not have.
                         For tag As Integer = 1 To 31
                             If DateTime.DaysInMonth(jahr, monat) >= tag Then
-                                Dim strT As String = maa.name
+                                Dim strT As String = CsvFeld(maa.name)
                                 ' The date is written as day.month.year without leading zeros.
                                 strT += ";" & tag & "." & monat & "." & jahr
                                 strT += ";" & prg.getWochentag(jahr, monat, tag)
@@ -471,7 +477,7 @@ Partial Public Class FrmMain
                                 End If
                                 ' The Bemerkung column comes from the third field of the day
                                 ' entry.
-                                strT += ";" & maa.tag(tag, monat, 3)
+                                strT += ";" & CsvFeld(maa.tag(tag, monat, 3))
                                 Dim dif As Integer
                                 Dim tzeitX As String
                                 Dim mint As Integer
@@ -504,15 +510,25 @@ Partial Public Class FrmMain
                     Next
                 Next
                 ' Encoding.Default writes in the system's ANSI code page, not UTF-8.
-                Dim sw As New IO.StreamWriter(SaveFileDialog1.FileName, False, Encoding.Default)
-                sw.WriteLine(str)
-                sw.Close()
+                Using sw As New IO.StreamWriter(SaveFileDialog1.FileName, False, Encoding.Default)
+                    sw.WriteLine(str)
+                End Using
             Catch ex As Exception
                 sf.MSG("Fehler beim Export", ex.Message, ClassSFTool.MyMessageBox.Ok)
             End Try
         End If
     End Sub
 
+
+    ' A field with a semicolon, quote or line break is quoted, with its quotes doubled, so the
+    ' columns stay in line.
+    Private Function CsvFeld(ByVal wert As String) As String
+        If wert Is Nothing Then Return ""
+        If wert.IndexOfAny(New Char() {";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & wert.Replace("""", """""") & """"
+        End If
+        Return wert
+    End Function
 
     Private Sub MailSendenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MailSendenToolStripMenuItem.Click
         ' Sending mail uses the same path as printing.
