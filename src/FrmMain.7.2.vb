@@ -386,52 +386,55 @@ Partial Public Class FrmMain
             Dim dpix, dpiy As Integer
             dpix = CInt(g.DpiX)
             dpiy = CInt(g.DpiY)
+            g.Dispose()
             bm.Dispose()
 
             Me.Cursor = Cursors.WaitCursor
             ' The dpix and dpiy factors cancel, so each side is sf.MMinZoll(size) × 150 pixels
             ' regardless of the reported resolution.
-            Dim bm1 As New Bitmap(CInt(sf.MMinZoll(breite) * dpix * (drpi / dpix)), CInt(sf.MMinZoll(hoehe) * dpiy * (drpi / dpiy)), Imaging.PixelFormat.Format24bppRgb)
-            Dim gr As Graphics = Graphics.FromImage(bm1)
+            Using bm1 As New Bitmap(CInt(sf.MMinZoll(breite) * dpix * (drpi / dpix)), CInt(sf.MMinZoll(hoehe) * dpiy * (drpi / dpiy)), Imaging.PixelFormat.Format24bppRgb)
+                Using gr As Graphics = Graphics.FromImage(bm1)
 
 
-            gr.Clear(Drawing.Color.White)
-            gr.PageUnit = GraphicsUnit.Millimeter
+                    gr.Clear(Drawing.Color.White)
+                    gr.PageUnit = GraphicsUnit.Millimeter
 
-            gr.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
-            gr.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+                    gr.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
+                    gr.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
 
-            ' With PageUnit Millimeter, drawing units are converted at the bitmap's own
-            ' resolution. Scaling by 150/DPI makes the drawing fill the 150-pixel-per-inch bitmap,
-            ' e.g. a factor of 1.5625 at 96 dpi.
-            gr.ScaleTransform(CSng(drpi / dpix), CSng(drpi / dpiy))
+                    ' With PageUnit Millimeter, drawing units are converted at the bitmap's own
+                    ' resolution. Scaling by 150/DPI makes the drawing fill the 150-pixel-per-inch bitmap,
+                    ' e.g. a factor of 1.5625 at 96 dpi.
+                    gr.ScaleTransform(CSng(drpi / dpix), CSng(drpi / dpiy))
 
-            ' Dienstplan anzeigen:
-            SaveFileDialog1.InitialDirectory = sf.PfadEigeneDateien
-            SaveFileDialog1.Filter = "JPEG-Bilddatei (*.jpg)|*.jpg|Bitmap-Bilddatei (*.bmp)|*.bmp"
-            SaveFileDialog1.FilterIndex = 1
-            SaveFileDialog1.RestoreDirectory = True
-            SaveFileDialog1.FileName = "DPBildExport"
-            SaveFileDialog1.DefaultExt = "*.jpg"
+                    ' Dienstplan anzeigen:
+                    SaveFileDialog1.InitialDirectory = sf.PfadEigeneDateien
+                    SaveFileDialog1.Filter = "JPEG-Bilddatei (*.jpg)|*.jpg|Bitmap-Bilddatei (*.bmp)|*.bmp"
+                    SaveFileDialog1.FilterIndex = 1
+                    SaveFileDialog1.RestoreDirectory = True
+                    SaveFileDialog1.FileName = "DPBildExport"
+                    SaveFileDialog1.DefaultExt = "*.jpg"
 
-            If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) And SaveFileDialog1.FileName > "" Then
-                ' The format comes from the last three letters of the chosen name. Any other
-                ' extension leaves the bitmap unpainted and saves nothing, without a message.
-                Dim format As String = LCase(Strings.Right(SaveFileDialog1.FileName, 3))
-                If format = "jpg" Or format = "bmp" Then
-                    ' Painting happens only after the dialog is confirmed, so a cancelled dialog
-                    ' skips rendering.
-                    anzeige.paint(gr, 1.0)
-                    If format = "jpg" Then
-                        bm1.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Jpeg)
-                    ElseIf format = "bmp" Then
-                        bm1.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Bmp)
+                    If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) And SaveFileDialog1.FileName > "" Then
+                        ' The format comes from the last three letters of the chosen name. Any other
+                        ' extension leaves the bitmap unpainted and saves nothing, without a message.
+                        Dim format As String = LCase(Strings.Right(SaveFileDialog1.FileName, 3))
+                        If format = "jpg" Or format = "bmp" Then
+                            ' Painting happens only after the dialog is confirmed, so a cancelled dialog
+                            ' skips rendering.
+                            anzeige.paint(gr, 1.0)
+                            If format = "jpg" Then
+                                bm1.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Jpeg)
+                            ElseIf format = "bmp" Then
+                                bm1.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Bmp)
+                            End If
+                        End If
                     End If
-                End If
-            End If
-            Me.Cursor = Cursors.Default
-            bm1.Dispose()
+                    Me.Cursor = Cursors.Default
+                End Using
+            End Using
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show("Fehler beim Bildexport: " & ex.Message)
         End Try
     End Sub
@@ -495,7 +498,7 @@ Partial Public Class FrmMain
                                 ' Looping to 31 and skipping days past the month's end gives one
                                 ' row per real date, e.g. 28 or 29 rows for February.
                                 If DateTime.DaysInMonth(jahr, monat) >= tag Then
-                                    Dim Zeitzeile As String = .name
+                                    Dim Zeitzeile As String = CsvFeld(.name)
                                     ' Day and month are written without leading zeros, e.g.
                                     ' 5.3.2011.
                                     Zeitzeile &= ";" & tag & "." & monat & "." & jahr
@@ -505,7 +508,7 @@ Partial Public Class FrmMain
                                     Else
                                         Zeitzeile &= ";"
                                     End If
-                                    Zeitzeile &= ";" & .tag(tag, monat, 3)
+                                    Zeitzeile &= ";" & CsvFeld(.tag(tag, monat, 3))
                                     Dim i As Integer
                                     Dim azs As String
                                     For i = 1 To 8
@@ -550,8 +553,11 @@ Partial Public Class FrmMain
                 ' Encoding.Default is the system ANSI code page. False replaces an existing file
                 ' instead of appending to it.
                 reader = New IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Default)
-                reader.WriteLine(CSV)
-                reader.Close()
+                Try
+                    reader.WriteLine(CSV)
+                Finally
+                    reader.Close()
+                End Try
 
             Catch ex As Exception
                 sf.MSG("Fehler beim Export", ex.Message, ClassSFTool.MyMessageBox.Ok)
@@ -559,6 +565,14 @@ Partial Public Class FrmMain
         End If
 
     End Sub
+
+    Private Function CsvFeld(ByVal wert As String) As String
+        If wert Is Nothing Then Return ""
+        If wert.IndexOfAny(New Char() {";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & wert.Replace("""", """""") & """"
+        End If
+        Return wert
+    End Function
 
     Private Sub MailSendenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MailSendenToolStripMenuItem.Click
         ' -----------------------------------------------------------------------------
@@ -584,27 +598,29 @@ Partial Public Class FrmMain
             Dim dpix, dpiy As Integer
             dpix = CInt(g.DpiX)
             dpiy = CInt(g.DpiY)
+            g.Dispose()
             bm.Dispose()
 
             Me.Cursor = Cursors.WaitCursor
-            Dim bm1 As New Bitmap(CInt(sf.MMinZoll(breite) * dpix * (drpi / dpix)), CInt(sf.MMinZoll(hoehe) * dpiy * (drpi / dpiy)), Imaging.PixelFormat.Format24bppRgb)
-            Dim gr As Graphics = Graphics.FromImage(bm1)
+            Using bm1 As New Bitmap(CInt(sf.MMinZoll(breite) * dpix * (drpi / dpix)), CInt(sf.MMinZoll(hoehe) * dpiy * (drpi / dpiy)), Imaging.PixelFormat.Format24bppRgb)
+                Using gr As Graphics = Graphics.FromImage(bm1)
 
 
-            gr.Clear(Drawing.Color.White)
-            gr.PageUnit = GraphicsUnit.Millimeter
+                    gr.Clear(Drawing.Color.White)
+                    gr.PageUnit = GraphicsUnit.Millimeter
 
-            gr.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
-            gr.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+                    gr.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
+                    gr.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
 
-            gr.ScaleTransform(CSng(drpi / dpix), CSng(drpi / dpiy))
+                    gr.ScaleTransform(CSng(drpi / dpix), CSng(drpi / dpiy))
 
-            ' Dienstplan anzeigen:
-            anzeige.paint(gr, 1.0)
-            ' Each run overwrites the same file in the temp folder.
-            bm1.Save(System.IO.Path.GetTempPath & "\DP_Dienstplan.jpg", Imaging.ImageFormat.Jpeg)
-            Me.Cursor = Cursors.Default
-            bm1.Dispose()
+                    ' Dienstplan anzeigen:
+                    anzeige.paint(gr, 1.0)
+                    ' Each run overwrites the same file in the temp folder.
+                    bm1.Save(System.IO.Path.GetTempPath & "\DP_Dienstplan.jpg", Imaging.ImageFormat.Jpeg)
+                    Me.Cursor = Cursors.Default
+                End Using
+            End Using
 
             FormMail.ShowDialog()   ' nur die Bilddatei erzeugen und dann email formular starten
         Catch ex As Exception
