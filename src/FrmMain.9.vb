@@ -21,5 +21,5 @@ Partial Public Class FrmMain
     ''' every GetHdc needs exactly one matching ReleaseHdc.
     ''' </summary>
     Private Declare Function GetDeviceCaps Lib "gdi32.dll" (ByVal hdc As IntPtr, _
-      ByVal nIndex As Long) As Integer
+      ByVal nIndex As Integer) As Integer
 End Class
