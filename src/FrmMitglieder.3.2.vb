@@ -179,8 +179,9 @@ Partial Public Class FrmMitglieder
             For Each team In teams.Values
                 If team.name <> "Alle Mitarbeiter" Then ListBoxTeams.Items.Add(team.name)
             Next
-            ' The delete button stays off until an employee exists again.
-            If ModInit.ma.Count = 0 Then ButtonDeleteMitglied.Enabled = False
+            ' The delete button and the tabs stay off until an employee is selected again.
+            ButtonDeleteMitglied.Enabled = False
+            TabControl1.Enabled = False
         End If
 
     End Sub
