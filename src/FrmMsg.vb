@@ -34,11 +34,20 @@ Public Class FrmMsg
         Me.Close()
     End Sub
 
+    Private eingabeGeleert As Boolean = False
+
     Private Sub FrmMsg_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' The box is cleared on every activation, so it starts empty and no earlier answer
-        ' remains.
-        TextBoxEingabe.Text = ""
+        ' The box is cleared on the first activation of each showing, so it starts empty and
+        ' no earlier answer remains.
+        If Not eingabeGeleert Then
+            TextBoxEingabe.Text = ""
+            eingabeGeleert = True
+        End If
         TextBoxEingabe.Focus()
+    End Sub
+
+    Private Sub FrmMsg_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        eingabeGeleert = False
     End Sub
 
     Private Sub Panel3_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel3.Paint
