@@ -315,7 +315,6 @@ Public Class FrmSicherheit
 
         ' Auswahl aufheben
         ListBox1.Items.Clear()
-        ListBox1.SelectedItem = benutzer(0, 0)
 
         'Inhalt der Textfelder für den ersten user eintragen
         TextName.Text = benutzer(0, 0)
@@ -351,6 +350,7 @@ Public Class FrmSicherheit
             ListBox1.Items.Add(benutzer(i, 0))
             i = i + 1
         End While
+        ListBox1.SelectedItem = benutzer(0, 0)
     End Sub
 
 
