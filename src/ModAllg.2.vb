@@ -3,9 +3,9 @@ Module ModAllg
     Sub feiertagsberechnung(ByVal jahr As Integer)
         For zfeiertag = 1 To feiertag_ende
             Select Case feiertag(zfeiertag).name
-                Case "Neujahr" : feiertag(zfeiertag).datum = CDate("01.01." & prg.jahr)
-                Case "Hl. Drei Könige" : feiertag(zfeiertag).datum = CDate("06.01." & prg.jahr)
-                Case "Valentinstag" : feiertag(zfeiertag).datum = CDate("14.02." & prg.jahr)
+                Case "Neujahr" : feiertag(zfeiertag).datum = CDate("01.01." & jahr)
+                Case "Hl. Drei Könige" : feiertag(zfeiertag).datum = CDate("06.01." & jahr)
+                Case "Valentinstag" : feiertag(zfeiertag).datum = CDate("14.02." & jahr)
                 Case "Rosenmontag"
                 Case "Fastnacht"
                 Case "Aschermittwoch"
@@ -14,22 +14,22 @@ Module ModAllg
                 Case "Karfreitag"
                 Case "Ostersonntag"
                 Case "Ostermontag"
-                Case "Maifeiertag" : feiertag(zfeiertag).datum = CDate("01.05." & prg.jahr)
+                Case "Maifeiertag" : feiertag(zfeiertag).datum = CDate("01.05." & jahr)
                 Case "Chr. Himmelfahrt"
                 Case "Pfingstsonntag"
                 Case "Pfingstmontag"
                 Case "Fronleichnahm"
-                Case "Mariahimmelfahrt" : feiertag(zfeiertag).datum = CDate("15.08." & prg.jahr)
-                Case "Tag der dt. Einheit" : feiertag(zfeiertag).datum = CDate("03.10." & prg.jahr)
+                Case "Mariahimmelfahrt" : feiertag(zfeiertag).datum = CDate("15.08." & jahr)
+                Case "Tag der dt. Einheit" : feiertag(zfeiertag).datum = CDate("03.10." & jahr)
                 Case "Buß-´und Bettag"
-                Case "Allerheiligen" : feiertag(zfeiertag).datum = CDate("01.11." & prg.jahr)
-                Case "Heilig Abend" : feiertag(zfeiertag).datum = CDate("24.12." & prg.jahr)
-                Case "1. Weihnachtsfeiertag" : feiertag(zfeiertag).datum = CDate("25.12." & prg.jahr)
-                Case "2. Weihnachtsfeiertag" : feiertag(zfeiertag).datum = CDate("26.12." & prg.jahr)
+                Case "Allerheiligen" : feiertag(zfeiertag).datum = CDate("01.11." & jahr)
+                Case "Heilig Abend" : feiertag(zfeiertag).datum = CDate("24.12." & jahr)
+                Case "1. Weihnachtsfeiertag" : feiertag(zfeiertag).datum = CDate("25.12." & jahr)
+                Case "2. Weihnachtsfeiertag" : feiertag(zfeiertag).datum = CDate("26.12." & jahr)
             End Select
             ' Entries after 21 keep their day and month and only get the new year. This relies on
             ' the date text starting with "dd.MM.".
-            If zfeiertag > 21 Then feiertag(zfeiertag).datum = CDate(Left(feiertag(zfeiertag).datum, 6) & prg.jahr)
+            If zfeiertag > 21 Then feiertag(zfeiertag).datum = CDate(Left(feiertag(zfeiertag).datum, 6) & jahr)
         Next
     End Sub
 
