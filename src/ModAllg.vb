@@ -2,18 +2,18 @@ Module ModAllg
 
 
     ''' <summary>
-    ''' Fixed holidays are stored as "dd.MM.yyyy" strings for prg.jahr. The Easter-dependent names
+    ''' Fixed holidays are stored as "dd.MM.yyyy" strings for the given jahr. The Easter-dependent names
     ''' are left as they are here because feiertage sets them.
     ''' </summary>
     Sub feiertagsberechnung(jahr As Integer)
         For i As Integer = 1 To feiertag_ende
             Select Case feiertag(i).name
                 Case "Neujahr"
-                    feiertag(i).datum = "01.01." & prg.jahr
+                    feiertag(i).datum = "01.01." & jahr
                 Case "Hl. Drei Könige"
-                    feiertag(i).datum = "06.01." & prg.jahr
+                    feiertag(i).datum = "06.01." & jahr
                 Case "Valentinstag"
-                    feiertag(i).datum = "14.02." & prg.jahr
+                    feiertag(i).datum = "14.02." & jahr
                 Case "Rosenmontag"
                 Case "Fastnacht"
                 Case "Aschermittwoch"
@@ -23,28 +23,28 @@ Module ModAllg
                 Case "Ostersonntag"
                 Case "Ostermontag"
                 Case "Maifeiertag"
-                    feiertag(i).datum = "01.05." & prg.jahr
+                    feiertag(i).datum = "01.05." & jahr
                 Case "Chr. Himmelfahrt"
                 Case "Pfingstsonntag"
                 Case "Pfingstmontag"
                 Case "Fronleichnahm"
                 Case "Mariahimmelfahrt"
-                    feiertag(i).datum = "15.08." & prg.jahr
+                    feiertag(i).datum = "15.08." & jahr
                 Case "Tag der dt. Einheit"
-                    feiertag(i).datum = "03.10." & prg.jahr
+                    feiertag(i).datum = "03.10." & jahr
                 Case "Buß-´und Bettag"
                 Case "Allerheiligen"
-                    feiertag(i).datum = "01.11." & prg.jahr
+                    feiertag(i).datum = "01.11." & jahr
                 Case "Heilig Abend"
-                    feiertag(i).datum = "24.12." & prg.jahr
+                    feiertag(i).datum = "24.12." & jahr
                 Case "1. Weihnachtsfeiertag"
-                    feiertag(i).datum = "25.12." & prg.jahr
+                    feiertag(i).datum = "25.12." & jahr
                 Case "2. Weihnachtsfeiertag"
-                    feiertag(i).datum = "26.12." & prg.jahr
+                    feiertag(i).datum = "26.12." & jahr
             End Select
             ' Entries after 21 keep their stored day and month in the first six characters and
             ' only get the year replaced.
-            If i > 21 Then feiertag(i).datum = Left(feiertag(i).datum, 6) & prg.jahr
+            If i > 21 Then feiertag(i).datum = Left(feiertag(i).datum, 6) & jahr
         Next
     End Sub
 
@@ -138,7 +138,7 @@ Module ModAllg
             FrmMain.ToolStripMenuItemSpeichern.PerformClick()
         Else
             'speichern erlaubt
-            If user > -1 AndAlso My.Settings.NurLesen = False And Rechte(user, 7) = 1 AndAlso sf.MSG("Datenspeicherung", "Sollen die Daten gespeichert werden?", ClassSFTool.MyMessageBox.Frage) = "ja" Then
+            If user > -1 AndAlso My.Settings.NurLesen = False AndAlso Rechte(user, 7) = 1 AndAlso sf.MSG("Datenspeicherung", "Sollen die Daten gespeichert werden?", ClassSFTool.MyMessageBox.Frage) = "ja" Then
                 FrmMain.ToolStripMenuItemSpeichern.PerformClick()
                 Return
             End If
