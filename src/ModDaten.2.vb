@@ -319,6 +319,7 @@ Module ModDaten
 
             Catch ex As Exception
                 sf.MSG("Fehler beim Speichern der Datei!", ex.Message, LorneTor.MyMessageBox.Ok)
+                If stream IsNot Nothing Then stream.Close()
             End Try
 
         End If
@@ -354,6 +355,7 @@ Module ModDaten
         End If
         If Right(filename, 6) = ".prinetor" Then
             Do
+                Dim stream As FileStream = Nothing
                 Try
                     If prg.filenameLock <> "" And File.Exists(prg.filenameLock) Then File.Delete(prg.filenameLock)
                     prg.dateiSelect = filename
@@ -361,7 +363,7 @@ Module ModDaten
                         filename = filenamebackup
                         filenamebackup = ""
                     End If
-                    Dim stream As New FileStream(filename, FileMode.Open, FileAccess.Read, FileShare.None)
+                    stream = New FileStream(filename, FileMode.Open, FileAccess.Read, FileShare.None)
                     Dim r As New BinaryReader(stream)
 
                     'Zuletzt geladene Datei merken
@@ -673,6 +675,8 @@ Module ModDaten
                             Dim sStrikeout As Boolean = r.ReadBoolean
                             If sBold Then ii = ii Or FontStyle.Bold
                             If sItalic Then ii = ii Or FontStyle.Italic
+                            If sUnderline Then ii = ii Or FontStyle.Underline
+                            If sStrikeout Then ii = ii Or FontStyle.Strikeout
                             b.Font = New Font(sName, sSize, ii)
                             b.FontFarbe = Color.FromArgb(r.ReadInt32)
                             b.KurzBezeichnung = r.ReadString
@@ -745,6 +749,7 @@ Module ModDaten
                     End If
                 Catch ex As Exception
                     sf.MSG("Fehler beim Laden der Datei!", " Die Datei scheint defekt zu sein, bitte versuchuchen Sie die Backupdatei zu laden. Fehlermeldung beim Laden: " & ex.Message, LorneTor.MyMessageBox.Ok)
+                    If stream IsNot Nothing Then stream.Close()
                     ma.Clear()
                     teams.Clear()
                     Dim strFilemane As String = Left(filename, Len(filename) - 6) & "_Backup.prinetor"
@@ -1143,8 +1148,7 @@ Module ModDaten
                         file_netzfilename = ""
                         sf.MSG("Sicherheitsfehler!", "Die Datei gehört zu einer anderen Benutzergruppe! Lesen Sie in der Hilfe unter: Arbeiten im Netz!", LorneTor.MyMessageBox.Ok)
                         gesperrt = False
-                    Else
-                        Exit Do
+                        Continue Do
                     End If
 
                     FrmMain.StatusBar1.Refresh()
@@ -1170,6 +1174,7 @@ Module ModDaten
                         FrmMain.ToolStripMenuItemSpeichernUnter.Enabled = False
 
                     End If
+                    Exit Do
 
                 Catch ex As Exception
 
@@ -1186,7 +1191,7 @@ Module ModDaten
             Loop
         End If
 
-        If (FileVersion <> Int(Left(My.Settings.Programmversion, 1))) Then
+        If File.Exists(filename) AndAlso (FileVersion <> Int(Left(My.Settings.Programmversion, 1))) Then
             Try
                 'Kopie der alten Datei vor dem Speichern
                 My.Computer.FileSystem.CopyFile(filename, Left(filename, Len(filename) - 6) & " Version " & FileVersion & ".prinetor")
@@ -1202,7 +1207,7 @@ Module ModDaten
         Dim newfname As String = Path.GetFileNameWithoutExtension(oldfilename) &
             String.Format("{0:-yyyy-MM-dd}", Today) & ".prinetor"
         Dim newfilename As String = Path.Combine(backupdir, newfname)
-        If File.Exists(newfname) = False Or netzfähig = False Then
+        If File.Exists(newfilename) = False Or netzfähig = False Then
             Try
                 File.Copy(oldfilename, newfilename, True)
             Catch ex As Exception
@@ -1217,8 +1222,9 @@ Module ModDaten
         Dim Mon_Current As Integer = prg.monatStart
         Dim FileVersion As Integer
         Dim erstelldatum As DateTime
+        Dim stream As FileStream = Nothing
         Try
-            Dim stream = New FileStream(filename, FileMode.Open, FileAccess.Read, FileShare.None)
+            stream = New FileStream(filename, FileMode.Open, FileAccess.Read, FileShare.None)
             Dim r As New BinaryReader(stream)
             'Zuletzt geladene Datei merken
             'Überprüfen der Datei auf richtige Größe
@@ -1451,6 +1457,7 @@ Module ModDaten
             MessageBox.Show("Es wurden die Daten von " & iCount & " Mitarbeitern übernommen.")
         Catch ex As Exception
             sf.MSG("Fehler beim Importieren der Daten!", ex.Message, LorneTor.MyMessageBox.Ok)
+            If stream IsNot Nothing Then stream.Close()
 
         End Try
         prg.jahr = Year_current
