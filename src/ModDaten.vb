@@ -4,7 +4,7 @@ Module ModDaten
         Dim dummy_single As Single
         Dim reserve_single As Single
         Dim dummy_int As Integer
-        Dim fs_temp As IO.FileStream
+        Dim fs_temp As IO.FileStream = Nothing
         Dim schreiben As Boolean
 
         FrmMain.ToolStripMenuItemSpeichern.Enabled = True
@@ -304,6 +304,7 @@ Module ModDaten
                 End If
 
             Catch ex As Exception
+                If fs_temp IsNot Nothing Then fs_temp.Close()
                 sf.MSG("Fehler beim Speichern der Datei!", ex.Message, ClassSFTool.MyMessageBox.Ok)
             End Try
         End If
@@ -324,6 +325,7 @@ Module ModDaten
         Dim programmversion As Integer
         Dim filenameWennBackupGenutzt As String = ""
         Dim filenameLockFile As String = Left(filename, Len(filename) - 5) & "lock"
+        Dim fs1 As IO.FileStream = Nothing
 
 
         Try
@@ -352,7 +354,7 @@ Module ModDaten
                     End If
 
                     ' Open the file with exclusive access.
-                    Dim fs1 As IO.FileStream = New IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                    fs1 = New IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
 
                     ' Create a BinaryReader on the file stream.
                     Dim gbtr As IO.BinaryReader = New IO.BinaryReader(fs1)
@@ -754,6 +756,7 @@ Module ModDaten
 
                     End If
                 Catch ex As Exception
+                    If fs1 IsNot Nothing Then fs1.Close()
                     sf.MSG("Fehler beim Laden der Datei!", " Die Datei scheint defekt zu sein, bitte versuchuchen Sie die Backupdatei zu laden. Fehlermeldung beim Laden: " & ex.Message, ClassSFTool.MyMessageBox.Ok)
                     ma.Clear()
                     teams.Clear()
@@ -1133,8 +1136,6 @@ Module ModDaten
                         file_netzfilename = ""
                         sf.MSG("Sicherheitsfehler!", "Die Datei gehört zu einer anderen Benutzergruppe! Lesen Sie in der Hilfe unter: Arbeiten im Netz!", ClassSFTool.MyMessageBox.Ok)
                         falscheBenutzergruppe = False
-                    Else
-                        Exit Do
                     End If
 
                     FrmMain.StatusBar1.Refresh()
@@ -1162,6 +1163,7 @@ Module ModDaten
                         FrmMain.ToolStripButtonSpeichern.Enabled = False
                         FrmMain.ToolStripMenuItemSpeichernUnter.Enabled = False
                     End If
+                    Exit Do
 
                 Catch ex As Exception
                     sf.MSG("Fehlermeldung", "Fehler beim Laden der Datei: " & filename & vbCrLf & ex.Message, ClassSFTool.MyMessageBox.Ok)
@@ -1176,8 +1178,10 @@ Module ModDaten
 
         If programmversion <> Int(Left(My.Settings.Programmversion, 1)) And programmversion < 7 Then
             Try
-                My.Computer.FileSystem.CopyFile(filename, Left(filename, Len(filename) - 6) & " Version " & programmversion & ".sfdpl")
-                MsgBox("Die Datei wurde auf die aktuelle Version konvertiert, die alte Datei finden Sie unter " & Left(filename, Len(filename) - 6) & " Version " & programmversion & ".sfdpl")
+                Dim quelleAlt As String = filename
+                If Not IO.File.Exists(quelleAlt) Then quelleAlt = Left(filename, Len(filename) - 6) & ".dpl"
+                My.Computer.FileSystem.CopyFile(quelleAlt, Left(filename, Len(filename) - 6) & " Version " & programmversion & IO.Path.GetExtension(quelleAlt))
+                MsgBox("Die Datei wurde auf die aktuelle Version konvertiert, die alte Datei finden Sie unter " & Left(filename, Len(filename) - 6) & " Version " & programmversion & IO.Path.GetExtension(quelleAlt))
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -1209,8 +1213,9 @@ Module ModDaten
         Dim dummy_bolean As Boolean
         Dim jahrVorjahr As Integer
         Dim monatStartVorjahr As Integer
+        Dim fs1 As IO.FileStream = Nothing
         Try
-            Dim fs1 As IO.FileStream = New IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            fs1 = New IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
 
             Dim gbtr As IO.BinaryReader = New IO.BinaryReader(fs1)
 
@@ -1430,6 +1435,7 @@ Module ModDaten
             gbtr.Close()
             MessageBox.Show("Es wurden die Daten von " & Zaehler & " Mitarbeitern übernommen.")
         Catch ex As Exception
+            If fs1 IsNot Nothing Then fs1.Close()
             sf.MSG("Fehler beim Importieren der Daten!", ex.Message, ClassSFTool.MyMessageBox.Ok)
         End Try
 
