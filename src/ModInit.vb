@@ -174,8 +174,8 @@ Module ModInit
 
         prg.monatStart = 1
         prg.monat = DateTime.Today.Month
-        ' The year is set to one before the current year, while the month is the current month.
-        prg.jahr = Today.Year - 1
+        ' The year is set to the current year, and the month is the current month.
+        prg.jahr = Today.Year
 
         eintragSamstag = 1
         eintragSonntag = 1
