@@ -372,6 +372,7 @@ Public Class ClassTabPage
             gr.DrawString(Me.textLinks(button), font1, bt, ModInit.sf.RecToRecF(r2), sf)
             Dim bt2 As New SolidBrush(design.ColorTitelText)
             gr.DrawString(Me.textLinks(button), font1, bt2, ModInit.sf.RecToRecF(r), sf)
+            rb.Dispose() : sf.Dispose() : bt.Dispose() : bt2.Dispose()
         ElseIf Me.TabpageLinksSelect = button Then
             Dim rb As New Drawing2D.LinearGradientBrush(r, SystemColors.GradientActiveCaption, Color.White, Drawing2D.LinearGradientMode.Vertical)
             rb.SetBlendTriangularShape(0.3)
@@ -389,6 +390,7 @@ Public Class ClassTabPage
             gr.DrawString(Me.textLinks(button), font1, bt, ModInit.sf.RecToRecF(r2), sf)
             Dim bt2 As New SolidBrush(design.ColorTitelText)
             gr.DrawString(Me.textLinks(button), font1, bt2, ModInit.sf.RecToRecF(r), sf)
+            rb.Dispose() : sf.Dispose() : bt.Dispose() : bt2.Dispose()
         Else
             Dim rb As New Drawing2D.LinearGradientBrush(r, SystemColors.GradientInactiveCaption, Color.White, Drawing2D.LinearGradientMode.Vertical)
             rb.SetBlendTriangularShape(0.3)
@@ -398,10 +400,11 @@ Public Class ClassTabPage
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Center
             gr.DrawString(Me.textLinks(button), font1, rb2, ModInit.sf.RecToRecF(r), sf)
+            rb.Dispose() : rb2.Dispose() : sf.Dispose()
         End If
-        ' With r at 0,0, the width Right - 1 keeps the right line inside the box, while the height
-        ' r.Bottom puts the bottom line one pixel below the visible area.
-        gr.DrawRectangle(Pens.Black, r.X, r.Y, (r.Right - 1), r.Bottom)
+        font1.Dispose()
+        ' With r at 0,0, Right - 1 and Bottom - 1 keep the right and bottom lines inside the box.
+        gr.DrawRectangle(Pens.Black, r.X, r.Y, (r.Right - 1), r.Bottom - 1)
     End Sub
     Public Sub selectButtonLinks(ByVal button As Integer)
         ' Only a change of selection refreshes the tabs and switches panels, and box 1 is not
@@ -540,9 +543,8 @@ Public Class ClassTeam
     End Sub
     Public Shared Function GetMitarbeiterInTeam(mitarbeiter As String, team As String) As Boolean
         'zunächst überprüfen, ob überhaupt Teams hinzugefügt wurden
-        If ModInit.teams.Count > 0 Then
-            ' Only an empty team list is guarded, and a name missing from a non-empty list is
-            ' passed straight to Item.
+        If ModInit.teams.Count > 0 AndAlso ModInit.teams.ContainsKey(team) Then
+            ' An empty team list or a name missing from the list returns False.
             For Each m In ModInit.teams.Item(team).Mitarbeiter
                 If m = mitarbeiter Then Return True
             Next
