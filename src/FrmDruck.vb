@@ -491,11 +491,16 @@ Public Class FrmDruck
         Dim merkJahr As Integer = prg.jahr
         Dim merkAnzeige As ClassProgramm.MyAnzeige = prg.Anzeige
         ' In staff mode the next member is taken only at the start of a fresh page. While
-        ' druck_neueseite is nonzero, the same member continues on another page. Dequeue throws on
-        ' an empty queue, for example in staff mode with nothing selected. Print passes that out
-        ' to the caller's Catch.
+        ' druck_neueseite is nonzero, the same member continues on another page. A run that starts
+        ' with an empty queue, as a print from the preview window does, takes the list selection
+        ' again. With nothing selected, maSel stays as it is.
         If My.Settings.AnzeigeMitarbeiter AndAlso druck_neueseite = 0 Then
-            maSel = Q.Dequeue
+            If Q.Count = 0 Then
+                For i As Integer = 0 To Me.ListBoxMitarbeiter.Items.Count - 1
+                    If Me.ListBoxMitarbeiter.GetSelected(i) Then Q.Enqueue(ma(Me.ListBoxMitarbeiter.Items(i)))
+                Next
+            End If
+            If Q.Count > 0 Then maSel = Q.Dequeue
             Class_Mitglieder.createMalist()
         End If
 
@@ -1046,8 +1051,9 @@ Public Class FrmDruck
             If NumericUpDownBis.Maximum < 2 Then NumericUpDownBis.Maximum = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, 12, 24)).Week
             ' Both controls jump to today's week within prg.jahr. Bis is set first, so setting Von
             ' never has to push Bis.
-            NumericUpDownBis.Value = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, Today.Month, Today.Day)).Week
-            NumericUpDownVon.Value = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, Today.Month, Today.Day)).Week
+            Dim heuteWoche As Decimal = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, Today.Month, Math.Min(Today.Day, Date.DaysInMonth(prg.jahr, Today.Month)))).Week
+            NumericUpDownBis.Value = Math.Min(heuteWoche, NumericUpDownBis.Maximum)
+            NumericUpDownVon.Value = Math.Min(heuteWoche, NumericUpDownVon.Maximum)
 
 
         End If
