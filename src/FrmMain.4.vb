@@ -128,6 +128,7 @@ Partial Public Class FrmMain
                         ' The dialog opens only for an active month; prg.tag is updated either
                         ' way.
                         If maSel.MonatAktiv(prg.monat) Then zeiten.ShowDialog()
+                        zeiten.Dispose()
                     End If
                 ElseIf prg.Anzeige <> ClassProgramm.MyAnzeige.Schichtplan Then
                     ' The comparisons are strict, so a click exactly on the grid's outer border
