@@ -173,7 +173,10 @@ Partial Public Class FrmMitglieder
                 Me.ListBoxTeams.Items.Add(t.name)
             End If
         Next
-        If ma.Count = 0 Then ButtonDeleteMitglied.Enabled = False
+        ' No employee is selected after the rebuild, and maSel still holds the deleted one, so the
+        ' delete button and the tabs stay off until an employee is selected again.
+        ButtonDeleteMitglied.Enabled = False
+        Me.TabControl1.Enabled = False
     End Sub
 
     Private Sub ListBoxMitarbeiter_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBoxMitarbeiter.SelectedIndexChanged
