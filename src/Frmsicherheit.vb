@@ -230,7 +230,6 @@ Public Class FrmSicherheit
 
         Loop
         ListBox1.Items.Clear()
-        ListBox1.SelectedItem = benutzer(0, 0)
         TextName.Text = benutzer(0, 0)
         TextPW.Text = benutzer(0, 1)
         For counter = 0 To CheckedListBox1.Items.Count - 1
@@ -257,6 +256,7 @@ Public Class FrmSicherheit
             ListBox1.Items.Add(benutzer(counter2, 0))
             counter2 = counter2 + 1
         Loop
+        ListBox1.SelectedItem = benutzer(0, 0)
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
