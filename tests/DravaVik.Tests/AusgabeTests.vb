@@ -92,6 +92,15 @@ Public Class AusgabeTests
             Assert.Equal(0.5, Math.Sqrt(m(0) ^ 2 + m(2) ^ 2), 4)
             Assert.Equal(10.0F, m(4))
         Next
+        ' Mitarbeiteransicht: Drucken im Vorschaufenster beginnt mit der Warteschlange, die die
+        ' Vorschau geleert hat, und nimmt die Auswahl der Liste wieder.
+        frm.RadioButtonTeam.Checked = False
+        frm.ListBoxMitarbeiter.ClearSelected()
+        frm.ListBoxMitarbeiter.SelectedItem = "Ben"
+        DravaVik.My.MySettings.Default.AnzeigeMitarbeiter = True
+        ModInit.maSel = ModInit.ma("Anna")
+        frm.PrintDocumentDienstplan.Print()
+        Assert.Same(ModInit.ma("Ben"), ModInit.maSel)
     End Sub
 
     Private Shared Function MailFormular(anhang As String) As FormMail
