@@ -120,5 +120,10 @@ Public Class ZeitkontoTests
         Assert.Equal(15D, frm.NumericUpDownRestZeitMin.Value)
         Assert.Equal(161D, frm.NumericUpDownStunden3.Value)
         Assert.Equal(30D, frm.NumericUpDownMinunten3.Value)
+        ' Nach dem Löschen ist niemand gewählt; die Karteikarten sind gesperrt, sonst brächte das
+        ' Namensfeld die Gelöschte zurück.
+        MitDialog(Bestaetigen, Sub() Aufruf(frm, "ButtonDeleteMitglied_Click"))
+        Assert.False(ModInit.ma.ContainsKey("Anna"))
+        Assert.False(frm.TabControl1.Enabled)
     End Sub
 End Class
