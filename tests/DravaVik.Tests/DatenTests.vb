@@ -155,6 +155,14 @@ Public Class DatenTests
     <Fact>
     Public Sub OhneSpeicherrechtSindSpeichernGesperrt()
         Programm.Start()
+        ' Sicherheitseinstellungen: nach dem Löschen eines Benutzers bleibt der Administrator
+        ' gewählt, sodass Änderungen nicht in einen leeren Platz gehen.
+        Dim dlg As New FrmSicherheit
+        Aufruf(dlg, "FrmSicherheit_Load")
+        Aufruf(dlg, "Button2_Click")
+        dlg.ListBox1.SelectedItem = "*Neuer Benutzer1"
+        Aufruf(dlg, "Button3_Click")
+        Assert.Equal("Administrator", dlg.ListBox1.SelectedItem)
         ModInit.benutzer(2, 0) = "Gast"
         For i = 0 To 50
             ModInit.Rechte(2, i) = 1
