@@ -47,6 +47,8 @@ Public Class OutlookMailItem
             Next
             Dim client As New Net.Mail.SmtpClient With {.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory, .PickupDirectoryLocation = ordner}
             client.Send(mail)
+            ' Under Mono, MailMessage.Dispose leaves the attachment files open.
+            mail.Attachments.Dispose()
         End Using
     End Sub
 End Class
