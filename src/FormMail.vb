@@ -236,6 +236,8 @@ Public Class FormMail
                 Try
                     smtpClient.Send(mail)
                 Finally
+                    ' Under Mono, MailMessage.Dispose leaves the attachment files open.
+                    mail.Attachments.Dispose()
                     mail.Dispose()
                 End Try
 
