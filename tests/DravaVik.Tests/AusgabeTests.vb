@@ -143,6 +143,7 @@ Public Class AusgabeTests
         Dim listener = Global.SmtpStandIn.SmtpStandIn.Starten(0, ordner, zertifikat)
         Try
             Dim frm = MailFormular("PDF-Inhalt SMTP")
+            frm.TextBoxEmpfänger.Text &= ";"   ' ein abschließendes Semikolon, wie beim Tippen einer Liste
             With DravaVik.My.MySettings.Default
                 .MailIstOutlook = False
                 .MailServer = "localhost"
@@ -156,6 +157,8 @@ Public Class AusgabeTests
             Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
         End Try
         PruefeMail(Eml(ordner), "PDF-Inhalt SMTP")
+        ' Der Anhang ist wieder frei, so kann der nächste Druck für die Mail ihn schreiben.
+        IO.File.WriteAllText(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "DravaVik.pdf"), "")
     End Sub
 
     <Fact>
