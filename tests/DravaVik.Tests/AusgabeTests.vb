@@ -25,12 +25,15 @@ Public Class AusgabeTests
         Dim datei = IO.Path.Combine(ordner, "export.csv")
         If IO.File.Exists(datei) Then IO.File.Delete(datei)
         ModInit.prg.dateiSelect = IO.Path.Combine(ordner, "export.sfdpl")
+        ModInit.ma("Anna").tag(5, 1, 3) = "Arzt; 9 Uhr"
         MitDialog(Bestaetigen, Sub() Aufruf(frm, "ExportAlsExcelCSVToolStripMenuItem_Click"))
         Dim zeilen = IO.File.ReadAllLines(IO.Directory.GetFiles(ordner)(0), Text.Encoding.Default).Where(Function(z) z <> "").ToArray()
         Assert.StartsWith("Name;Datum;Wochentag;Eintrag;Bemerkung;", zeilen(0))
         Assert.Equal(1 + 2 * 365, zeilen.Length)
         Assert.Equal("Urlaub", zeilen.First(Function(z) z.StartsWith("Anna;3.1.2025;")).Split(";"c)(3))
         Assert.Equal("Arzt", zeilen.First(Function(z) z.StartsWith("Anna;4.1.2025;")).Split(";"c)(4))
+        ' Ein Semikolon in der Bemerkung bleibt in seiner Spalte.
+        Assert.Contains(";""Arzt; 9 Uhr"";", zeilen.First(Function(z) z.StartsWith("Anna;5.1.2025;")))
         Dim ben = zeilen.First(Function(z) z.StartsWith("Ben;10.2.2025;")).Split(";"c)
         Assert.Equal(ModInit.box("Schicht1").Bezeichnung, ben(3))
         Assert.Equal("08:30", ben(13))
