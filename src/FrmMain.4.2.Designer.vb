@@ -202,7 +202,7 @@ Partial Class FrmMain
         Me.ToolStripMenuItemAnsicht75 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItemAnsicht100 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItemAnsicht150 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItemAnsicht25 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItemAnsicht200 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItemAnsichtSeitenbreite = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItemHilfe = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItemHilfeAnzeigen = New System.Windows.Forms.ToolStripMenuItem()
@@ -1658,7 +1658,7 @@ Partial Class FrmMain
         '
         'ToolStripMenuItemAnsicht
         '
-        Me.ToolStripMenuItemAnsicht.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItemAnsicht50, Me.ToolStripMenuItemAnsicht75, Me.ToolStripMenuItemAnsicht100, Me.ToolStripMenuItemAnsicht150, Me.ToolStripMenuItemAnsicht25, Me.ToolStripMenuItemAnsichtSeitenbreite})
+        Me.ToolStripMenuItemAnsicht.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItemAnsicht50, Me.ToolStripMenuItemAnsicht75, Me.ToolStripMenuItemAnsicht100, Me.ToolStripMenuItemAnsicht150, Me.ToolStripMenuItemAnsicht200, Me.ToolStripMenuItemAnsichtSeitenbreite})
         Me.ToolStripMenuItemAnsicht.Name = "ToolStripMenuItemAnsicht"
         Me.ToolStripMenuItemAnsicht.Size = New System.Drawing.Size(113, 36)
         Me.ToolStripMenuItemAnsicht.Text = "&Ansicht"
@@ -1687,11 +1687,11 @@ Partial Class FrmMain
         Me.ToolStripMenuItemAnsicht150.Size = New System.Drawing.Size(278, 44)
         Me.ToolStripMenuItemAnsicht150.Text = "150 %"
         '
-        'ToolStripMenuItemAnsicht25
+        'ToolStripMenuItemAnsicht200
         '
-        Me.ToolStripMenuItemAnsicht25.Name = "ToolStripMenuItemAnsicht25"
-        Me.ToolStripMenuItemAnsicht25.Size = New System.Drawing.Size(278, 44)
-        Me.ToolStripMenuItemAnsicht25.Text = "200 %"
+        Me.ToolStripMenuItemAnsicht200.Name = "ToolStripMenuItemAnsicht200"
+        Me.ToolStripMenuItemAnsicht200.Size = New System.Drawing.Size(278, 44)
+        Me.ToolStripMenuItemAnsicht200.Text = "200 %"
         '
         'ToolStripMenuItemAnsichtSeitenbreite
         '

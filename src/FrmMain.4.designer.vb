@@ -16,7 +16,7 @@ Partial Class FrmMain
     Friend WithEvents ToolStripMenuItemSicherheit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItemFeiertage As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItemMonatLöschen As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItemAnsicht25 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemAnsicht200 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItemAnsicht50 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItemAnsicht75 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItemAnsicht100 As System.Windows.Forms.ToolStripMenuItem
