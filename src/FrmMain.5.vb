@@ -331,24 +331,24 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub LinkLabelBezeichnungen_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelBezeichnungen.LinkClicked
-        Dim myFrmODtionen As New FormOptionen
+        Dim myFrmOptionen As New FormOptionen
         ' All three link labels open the options on tab index 3.
-        myFrmODtionen.TabControl1.SelectedIndex = 3
-        myFrmODtionen.ShowDialog()
+        myFrmOptionen.TabControl1.SelectedIndex = 3
+        myFrmOptionen.ShowDialog()
     End Sub
 
     Private Sub LinkLabelFonts_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelFonts.LinkClicked
-        Dim myFrmODtionen As New FormOptionen
-        myFrmODtionen.TabControl1.SelectedIndex = 3
-        myFrmODtionen.ShowDialog()
+        Dim myFrmOptionen As New FormOptionen
+        myFrmOptionen.TabControl1.SelectedIndex = 3
+        myFrmOptionen.ShowDialog()
 
     End Sub
 
     Private Sub LinkLabelFarben_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelFarben.LinkClicked
 
-        Dim myFrmODtionen As New FormOptionen
-        myFrmODtionen.TabControl1.SelectedIndex = 3
-        myFrmODtionen.ShowDialog()
+        Dim myFrmOptionen As New FormOptionen
+        myFrmOptionen.TabControl1.SelectedIndex = 3
+        myFrmOptionen.ShowDialog()
 
     End Sub
 
