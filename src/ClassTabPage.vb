@@ -112,7 +112,6 @@ Public Class ClassTabPage
             Dim format As New StringFormat
             format.LineAlignment = StringAlignment.Center
             format.Alignment = StringAlignment.Center
-            Dim txt As String = textLinks(1)
             ' Shadow is drawn at +1,+1 and +2,+2, then the text at +2,+2 over the second shadow,
             ' leaving a one-pixel shadow visible.
             rec.X = rec.X + 1
@@ -141,7 +140,6 @@ Public Class ClassTabPage
             Dim format As New StringFormat
             format.LineAlignment = StringAlignment.Center
             format.Alignment = StringAlignment.Center
-            Dim txt As String = textLinks(1)
             rec.X = rec.X + 1
             rec.Y = rec.Y + 1
             Dim farbe1 As New SolidBrush(design.ColorTitelSchatten)
