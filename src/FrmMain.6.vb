@@ -360,7 +360,7 @@ Partial Public Class FrmMain
             Dim hoch As Integer
             ' The heights are in the same unit as seite.breite. The staff-row layout grows by
             ' h_termin for each entry in malist.
-            If prg.Anzeige = 0 Then
+            If prg.Anzeige = ClassProgramm.MyAnzeige.Dienstplan Then
                 If My.Settings.AnzeigeMitarbeiter Then
                     hoch = 200
                 Else

@@ -29,7 +29,7 @@ Public Class FrmSicherheit
         If prg.sicherheitsStufe = 0 Then
             RadioButton1.Checked = True
 
-        ElseIf prg.sicherheitsStufe = 1 Then
+        ElseIf prg.sicherheitsStufe = ClassProgramm.MySicherheit.Pinnummer Then
             RadioButton2.Checked = True
         ElseIf prg.sicherheitsStufe = 2 Then
             RadioButton3.Checked = True
@@ -261,7 +261,7 @@ Public Class FrmSicherheit
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If RadioButton2.Checked = True Then
-            prg.sicherheitsStufe = 1
+            prg.sicherheitsStufe = ClassProgramm.MySicherheit.Pinnummer
         End If
     End Sub
 
