@@ -906,7 +906,7 @@ Public Class FrmDruck
                 NumericUpDownBis.Maximum = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, 12, 24)).Week
             End If
             ' Both ends start at the week of today's day and month taken in prg.jahr.
-            Dim heuteWoche As Decimal = CDec(ClassSFTool.GetCalendarWeek(New Date(prg.jahr, Today.Month, Math.Min(Today.Day, Date.DaysInMonth(prg.jahr, Today.Month)))).Week)
+            Dim heuteWoche As Decimal = ClassSFTool.GetCalendarWeek(New Date(prg.jahr, Today.Month, Math.Min(Today.Day, Date.DaysInMonth(prg.jahr, Today.Month)))).Week
             NumericUpDownBis.Value = Math.Min(heuteWoche, NumericUpDownBis.Maximum)
             NumericUpDownVon.Value = Math.Min(heuteWoche, NumericUpDownVon.Maximum)
         End If
