@@ -173,7 +173,7 @@ Public Class ClassAnzeige
     Public Sub paintDienstplan(ByVal gr As Graphics, ByVal zoom As Single)
 
         Dim y As Integer
-        Dim i, istart, iende, Evtl As Integer
+        Dim i, istart, iende, angezeigterTag As Integer
         Dim myrect, myrect0 As RectangleF
         Dim mystrformat As New StringFormat
         Dim myStil As System.Drawing.FontStyle
@@ -188,7 +188,7 @@ Public Class ClassAnzeige
         ' Keeps prg.jahr from entry. The code below raises prg.jahr for the planning year and for
         ' the December-to-January wrap, and both the employee-year view and the final restore
         ' start again from this value.
-        Dim Diensttag As Integer = prg.jahr
+        Dim merkJahr As Integer = prg.jahr
         Dim aktMonat As Boolean
         Dim dreieck(2) As System.Drawing.PointF
         Dim rc, gc, bc, rs, gs, bs, rh, gh, bh, z, j As Single
@@ -247,7 +247,7 @@ Public Class ClassAnzeige
                 ' Months before monatStart belong to the following calendar year. Example: with
                 ' monatStart 10, month 3 is drawn with prg.jahr + 1. This must happen before
                 ' DaysInMonth and feiertagsberechnung use the year. The value from entry, kept in
-                ' Diensttag, is written back at the end.
+                ' merkJahr, is written back at the end.
                 If prg.monat < prg.monatStart Then
                     prg.jahr += 1
                 End If
@@ -295,7 +295,7 @@ Public Class ClassAnzeige
                     ' is not 1 it shows both years, e.g. "2023 / 2024", with prg.jahr first reset
                     ' to the year from entry. The Punkte and Schichtplan views get no title here.
                     If My.Settings.AnzeigeMitarbeiter Then
-                        prg.jahr = Diensttag
+                        prg.jahr = merkJahr
                         If prg.Anzeige = ClassProgramm.MyAnzeige.Dienstplan Then
                             gr.DrawString(Trim(prg.titel) + strDatum, myfont3, New SolidBrush(box("Titel").FontFarbe), seite.randlinks, iende, StringFormat.GenericTypographic)
 
@@ -375,9 +375,9 @@ Public Class ClassAnzeige
 
                     ' In the month view the header runs from day 1 to the last day of the month.
                     ' With wochendruckTag > 0 only seven days starting at that day are shown, and
-                    ' Evtl, the day actually shown, runs on into the next month. Example: day 29
-                    ' in a 30-day month shows 29, 30, 1, 2, 3, 4, 5. The loop variable y only
-                    ' counts the seven steps.
+                    ' angezeigterTag, the day actually shown, runs on into the next month. Example:
+                    ' day 29 in a 30-day month shows 29, 30, 1, 2, 3, 4, 5. The loop variable y
+                    ' only counts the seven steps.
                     Dim mTagStart = 1
                     Dim mTagEnde As Integer = System.DateTime.DaysInMonth(prg.jahr, prg.monat)
 
@@ -385,21 +385,21 @@ Public Class ClassAnzeige
                     If prg.wochendruckTag > 0 Then  ' Filter nach Kalenderwochen
                         mTagStart = prg.wochendruckTag
                         mTagEnde = prg.wochendruckTag + 6
-                        Evtl = mTagStart - 1
+                        angezeigterTag = mTagStart - 1
                     End If
 
 
                     For y = mTagStart To mTagEnde ' mTagEnde Tage
                         If prg.wochendruckTag = 0 Then
-                            Evtl = y
+                            angezeigterTag = y
                         Else
-                            Evtl = Evtl + 1
+                            angezeigterTag = angezeigterTag + 1
                             ' Crossing the month end leaves prg.monat raised after the header
                             ' loop. Each employee row sets it back to wochendruckMonat before
                             ' drawing its own week.
-                            If Evtl > DateTime.DaysInMonth(prg.jahr, prg.monat) Then
+                            If angezeigterTag > DateTime.DaysInMonth(prg.jahr, prg.monat) Then
                                 prg.monat += 1
-                                Evtl = 1
+                                angezeigterTag = 1
                             End If
 
                         End If
@@ -407,11 +407,11 @@ Public Class ClassAnzeige
                         ' Mtag(day) records whether entries are allowed on that day. Holidays,
                         ' Sundays and Saturdays clear it when the matching eintragFeiertag,
                         ' eintragSonntag or eintragSamstag is 0.
-                        Mtag(Evtl) = True
+                        Mtag(angezeigterTag) = True
                         ifeiertag = False
 
                         For j = 1 To feiertag_ende
-                            If DateSerial(prg.jahr, prg.monat, Evtl) = feiertag(j).datum And feiertag(j).enable = 1 Then
+                            If DateSerial(prg.jahr, prg.monat, angezeigterTag) = feiertag(j).datum And feiertag(j).enable = 1 Then
                                 ifeiertag = True
                             End If
                         Next
@@ -427,7 +427,7 @@ Public Class ClassAnzeige
                             ' The 10 mm header cell is split into two 5 mm halves: the day number
                             ' on top and the weekday name below.
                             myrect.Height = 5
-                            gr.DrawString(CStr(Evtl), New Drawing.Font(box("DatumFeiertag").Font.Name, box("DatumFeiertag").Font.Size * zoom, box("DatumFeiertag").Font.Style), New SolidBrush(box("DatumFeiertag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            gr.DrawString(CStr(angezeigterTag), New Drawing.Font(box("DatumFeiertag").Font.Name, box("DatumFeiertag").Font.Size * zoom, box("DatumFeiertag").Font.Style), New SolidBrush(box("DatumFeiertag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
 
                             myrect.Y = iende + 5
@@ -437,42 +437,42 @@ Public Class ClassAnzeige
                             ' as FirstDayOfWeek.Sunday used elsewhere. That is why the comparisons
                             ' with FirstDayOfWeek.Sunday and Saturday below match Sunday and
                             ' Saturday.
-                            gr.DrawString(wochentag(Weekday(DateSerial(prg.jahr, prg.monat, Evtl))), New Drawing.Font(box("DatumFeiertag").Font.Name, box("DatumFeiertag").Font.Size * zoom, box("DatumFeiertag").Font.Style), New SolidBrush(box("DatumFeiertag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            gr.DrawString(wochentag(Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag))), New Drawing.Font(box("DatumFeiertag").Font.Name, box("DatumFeiertag").Font.Size * zoom, box("DatumFeiertag").Font.Style), New SolidBrush(box("DatumFeiertag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
 
-                            If eintragFeiertag = 0 Then Mtag(Evtl) = False
+                            If eintragFeiertag = 0 Then Mtag(angezeigterTag) = False
 
 
-                        ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl)) = FirstDayOfWeek.Sunday Then
+                        ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag)) = FirstDayOfWeek.Sunday Then
                             prg.paintDienstplanRec(gr, box("DatumSonntag").BoxFarbe, myrect, False)
 
                             myrect.Height = 5
-                            gr.DrawString(CStr(Evtl), New Drawing.Font(box("DatumSonntag").Font.Name, box("DatumSonntag").Font.Size * zoom, box("DatumSonntag").Font.Style), New SolidBrush(box("DatumSonntag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            gr.DrawString(CStr(angezeigterTag), New Drawing.Font(box("DatumSonntag").Font.Name, box("DatumSonntag").Font.Size * zoom, box("DatumSonntag").Font.Style), New SolidBrush(box("DatumSonntag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
 
                             myrect.Y = iende + 5
                             myrect.Height = 5
 
-                            gr.DrawString(wochentag(Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday)), New Drawing.Font(box("DatumSonntag").Font.Name, box("DatumSonntag").Font.Size * zoom, box("DatumSonntag").Font.Style), New SolidBrush(box("DatumSonntag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            gr.DrawString(wochentag(Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday)), New Drawing.Font(box("DatumSonntag").Font.Name, box("DatumSonntag").Font.Size * zoom, box("DatumSonntag").Font.Style), New SolidBrush(box("DatumSonntag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
 
-                            If eintragSonntag = 0 Then Mtag(Evtl) = False
+                            If eintragSonntag = 0 Then Mtag(angezeigterTag) = False
 
 
-                        ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl)) = FirstDayOfWeek.Saturday Then
+                        ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag)) = FirstDayOfWeek.Saturday Then
                             prg.paintDienstplanRec(gr, box("DatumSamstag").BoxFarbe, myrect, False)
                             myrect.Height = 5
 
-                            gr.DrawString(CStr(Evtl), New Drawing.Font(box("DatumSamstag").Font.Name, box("DatumSamstag").Font.Size * zoom, box("DatumSamstag").Font.Style), New SolidBrush(box("DatumSamstag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            gr.DrawString(CStr(angezeigterTag), New Drawing.Font(box("DatumSamstag").Font.Name, box("DatumSamstag").Font.Size * zoom, box("DatumSamstag").Font.Style), New SolidBrush(box("DatumSamstag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
 
                             myrect.Y = iende + 5
                             myrect.Height = 5
 
-                            gr.DrawString(wochentag(Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday)), New Drawing.Font(box("DatumSamstag").Font.Name, box("DatumSamstag").Font.Size * zoom, box("DatumSamstag").Font.Style), New SolidBrush(box("DatumSamstag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            gr.DrawString(wochentag(Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday)), New Drawing.Font(box("DatumSamstag").Font.Name, box("DatumSamstag").Font.Size * zoom, box("DatumSamstag").Font.Style), New SolidBrush(box("DatumSamstag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
 
-                            If eintragSamstag = 0 Then Mtag(Evtl) = False
+                            If eintragSamstag = 0 Then Mtag(angezeigterTag) = False
 
 
                         Else
@@ -480,7 +480,7 @@ Public Class ClassAnzeige
                             ' A non-empty field 1 in punkteWert(6) for the day colours the weekday
                             ' header with DatumFerien. The text still uses the DatumWochentag font
                             ' and colour.
-                            If punkteWert(6).tag(Evtl, prg.monat, 1) <> "" Then
+                            If punkteWert(6).tag(angezeigterTag, prg.monat, 1) <> "" Then
                                 prg.paintDienstplanRec(gr, box("DatumFerien").BoxFarbe, myrect, False)
                                 myrect.Height = 5
                             Else
@@ -489,12 +489,12 @@ Public Class ClassAnzeige
                             End If
 
 
-                            gr.DrawString(CStr(Evtl), New Drawing.Font(box("DatumWochentag").Font.Name, box("DatumWochentag").Font.Size * zoom, box("DatumWochentag").Font.Style), New SolidBrush(box("DatumWochentag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            gr.DrawString(CStr(angezeigterTag), New Drawing.Font(box("DatumWochentag").Font.Name, box("DatumWochentag").Font.Size * zoom, box("DatumWochentag").Font.Style), New SolidBrush(box("DatumWochentag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
                             myrect.Y = iende + 5
                             myrect.Height = 5
 
-                            gr.DrawString(wochentag(Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday)), New Drawing.Font(box("DatumWochentag").Font.Name, box("DatumWochentag").Font.Size * zoom, box("DatumWochentag").Font.Style), New SolidBrush(box("DatumWochentag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                            gr.DrawString(wochentag(Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday)), New Drawing.Font(box("DatumWochentag").Font.Name, box("DatumWochentag").Font.Size * zoom, box("DatumWochentag").Font.Style), New SolidBrush(box("DatumWochentag").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
                         End If
 
@@ -502,8 +502,8 @@ Public Class ClassAnzeige
                         ' The calendar week is drawn over each Monday. myrect.Y is iende + 5 at
                         ' this point, so the number sits at iende − 3, just above the header. Its
                         ' Arial 7 font is not scaled by zoom.
-                        If Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Monday Then
-                            gr.DrawString(CStr(ClassSFTool.GetCalendarWeek(New Date(prg.jahr, prg.monat, Evtl)).Week), New Drawing.Font("Arial", 7, FontStyle.Bold), Brushes.Gray, myrect.X + myrect.Width / 2, myrect.Y - 8, mystrformat)
+                        If Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Monday Then
+                            gr.DrawString(CStr(ClassSFTool.GetCalendarWeek(New Date(prg.jahr, prg.monat, angezeigterTag)).Week), New Drawing.Font("Arial", 7, FontStyle.Bold), Brushes.Gray, myrect.X + myrect.Width / 2, myrect.Y - 8, mystrformat)
 
                         End If
 
@@ -545,7 +545,7 @@ Public Class ClassAnzeige
                         If druck_neueseite > 0 Then
 
                             prg.monat = druck_neueseite
-                            prg.jahr = Diensttag
+                            prg.jahr = merkJahr
                             ' A resume month before monatStart lies in the following calendar
                             ' year.
                             If prg.monat < prg.monatStart Then
@@ -554,7 +554,7 @@ Public Class ClassAnzeige
 
                         Else
                             prg.monat = prg.monatStart
-                            prg.jahr = Diensttag
+                            prg.jahr = merkJahr
                         End If
 
                     Else
@@ -612,26 +612,26 @@ Public Class ClassAnzeige
                                 If prg.wochendruckTag > 0 Then  ' Filter nach Kalenderwochen
                                     mTagStart = prg.wochendruckTag
                                     mTagEnde = prg.wochendruckTag + 6
-                                    Evtl = mTagStart - 1
+                                    angezeigterTag = mTagStart - 1
                                     prg.monat = prg.wochendruckMonat
                                 End If
 
 
                                 For y = mTagStart To mTagEnde ' Diensttag
                                     If prg.wochendruckTag = 0 Then
-                                        Evtl = y
+                                        angezeigterTag = y
                                     Else
-                                        Evtl = Evtl + 1
-                                        If Evtl > System.DateTime.DaysInMonth(prg.jahr, prg.monat) Then
+                                        angezeigterTag = angezeigterTag + 1
+                                        If angezeigterTag > System.DateTime.DaysInMonth(prg.jahr, prg.monat) Then
                                             prg.monat += 1
-                                            Evtl = 1
+                                            angezeigterTag = 1
                                         End If
                                     End If
 
                                     ifeiertag = False
 
                                     For j = 1 To feiertag_ende
-                                        If DateSerial(prg.jahr, prg.monat, Evtl) = feiertag(j).datum And feiertag(j).enable = 1 Then
+                                        If DateSerial(prg.jahr, prg.monat, angezeigterTag) = feiertag(j).datum And feiertag(j).enable = 1 Then
                                             ifeiertag = True
                                         End If
                                     Next
@@ -649,7 +649,7 @@ Public Class ClassAnzeige
 
                                     ' "geplant" in field 2 makes paintDienstplanRec draw the cell
                                     ' as planned.
-                                    If (uMa.tag(Evtl, prg.monat, 2) = "geplant") Then
+                                    If (uMa.tag(angezeigterTag, prg.monat, 2) = "geplant") Then
                                         iplanung = True
                                     Else
                                         iplanung = False
@@ -660,7 +660,7 @@ Public Class ClassAnzeige
                                     ' vertical gradient. SetBlendTriangularShape(0.3) puts full
                                     ' red 30 % down from the top and white at both edges. The code
                                     ' text is then drawn in gray.
-                                    If uMa.tag(Evtl, prg.monat, 0) = "markiert" Then
+                                    If uMa.tag(angezeigterTag, prg.monat, 0) = "markiert" Then
                                         ' Farbverlauf bepinseln
                                         Dim Farbverlauf As New LinearGradientBrush(myrect, Color.White, Color.Red, LinearGradientMode.Vertical)
 
@@ -669,14 +669,14 @@ Public Class ClassAnzeige
 
                                         gr.FillRectangle(Farbverlauf, myrect)
 
-                                        If uMa.tag(Evtl, prg.monat, 1) <> "" Then
+                                        If uMa.tag(angezeigterTag, prg.monat, 1) <> "" Then
                                             ' A code is shown when right 23 is 0, when the row
                                             ' belongs to the user, or when the code starts with
                                             ' "S" (the Schicht and Sonstiges codes). Any other
                                             ' code, such as Urlaub or Krank, is masked as a gray
                                             ' "X".
-                                            If Rechte(user, 23) = 0 Or uMa.name = benutzer(user, 0) Or Left(uMa.tag(Evtl, prg.monat, 1), 1) = "S" Then
-                                                gr.DrawString(box(uMa.tag(Evtl, prg.monat, 1)).KurzBezeichnung, New Drawing.Font(box(uMa.tag(Evtl, prg.monat, 1)).Font.Name, box(uMa.tag(Evtl, prg.monat, 1)).Font.Size * zoom, box(uMa.tag(Evtl, prg.monat, 1)).Font.Style), New SolidBrush(Color.Gray), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                                            If Rechte(user, 23) = 0 Or uMa.name = benutzer(user, 0) Or Left(uMa.tag(angezeigterTag, prg.monat, 1), 1) = "S" Then
+                                                gr.DrawString(box(uMa.tag(angezeigterTag, prg.monat, 1)).KurzBezeichnung, New Drawing.Font(box(uMa.tag(angezeigterTag, prg.monat, 1)).Font.Name, box(uMa.tag(angezeigterTag, prg.monat, 1)).Font.Size * zoom, box(uMa.tag(angezeigterTag, prg.monat, 1)).Font.Style), New SolidBrush(Color.Gray), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
                                             Else
                                                 gr.DrawString("X", New Drawing.Font(box("Urlaub").Font.Name, box("Urlaub").Font.Size * zoom, box("Urlaub").Font.Style), New SolidBrush(Color.Gray), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
@@ -685,18 +685,18 @@ Public Class ClassAnzeige
                                         End If
                                     Else
 
-                                        If uMa.tag(Evtl, prg.monat, 1) <> "" Then ' Task
+                                        If uMa.tag(angezeigterTag, prg.monat, 1) <> "" Then ' Task
                                             ' Same visibility rule as for marked cells. Masked
                                             ' codes are painted in the Urlaub colour with "X" and
                                             ' set no legend flag, so the legend never lists a
                                             ' masked code.
-                                            If Rechte(user, 23) = 0 Or uMa.name = benutzer(user, 0) Or Left(uMa.tag(Evtl, prg.monat, 1), 1) = "S" Then
-                                                prg.paintDienstplanRec(gr, box(uMa.tag(Evtl, prg.monat, 1)).BoxFarbe, myrect, iplanung)
-                                                gr.DrawString(box(uMa.tag(Evtl, prg.monat, 1)).KurzBezeichnung, New Drawing.Font(box(uMa.tag(Evtl, prg.monat, 1)).Font.Name, box(uMa.tag(Evtl, prg.monat, 1)).Font.Size * zoom, box(uMa.tag(Evtl, prg.monat, 1)).Font.Style), New SolidBrush(box(uMa.tag(Evtl, prg.monat, 1)).FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
+                                            If Rechte(user, 23) = 0 Or uMa.name = benutzer(user, 0) Or Left(uMa.tag(angezeigterTag, prg.monat, 1), 1) = "S" Then
+                                                prg.paintDienstplanRec(gr, box(uMa.tag(angezeigterTag, prg.monat, 1)).BoxFarbe, myrect, iplanung)
+                                                gr.DrawString(box(uMa.tag(angezeigterTag, prg.monat, 1)).KurzBezeichnung, New Drawing.Font(box(uMa.tag(angezeigterTag, prg.monat, 1)).Font.Name, box(uMa.tag(angezeigterTag, prg.monat, 1)).Font.Size * zoom, box(uMa.tag(angezeigterTag, prg.monat, 1)).Font.Style), New SolidBrush(box(uMa.tag(angezeigterTag, prg.monat, 1)).FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
                                                 ' Only unmasked, unmarked cells flag their code for
                                                 ' the legend. A code that appears only in marked
                                                 ' cells is therefore absent from the legend.
-                                                box(uMa.tag(Evtl, prg.monat, 1)).legende = True
+                                                box(uMa.tag(angezeigterTag, prg.monat, 1)).legende = True
                                             Else
                                                 prg.paintDienstplanRec(gr, box("Urlaub").BoxFarbe, myrect, iplanung)
                                                 gr.DrawString("X", New Drawing.Font(box("Urlaub").Font.Name, box("Urlaub").Font.Size * zoom, box("Urlaub").Font.Style), New SolidBrush(box("Urlaub").FontFarbe), myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
@@ -711,25 +711,25 @@ Public Class ClassAnzeige
                                             ' weekday colour.
                                             If ifeiertag And uMa.Arbeitstage(8) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminFeiertag").BoxFarbe, myrect, False)
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Sunday And uMa.Arbeitstage(7) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Sunday And uMa.Arbeitstage(7) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSonntag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Saturday And uMa.Arbeitstage(6) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Saturday And uMa.Arbeitstage(6) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Monday And uMa.Arbeitstage(1) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Monday And uMa.Arbeitstage(1) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Tuesday And uMa.Arbeitstage(2) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Tuesday And uMa.Arbeitstage(2) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Wednesday And uMa.Arbeitstage(3) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Wednesday And uMa.Arbeitstage(3) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Thursday And uMa.Arbeitstage(4) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Thursday And uMa.Arbeitstage(4) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
 
-                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, Evtl), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Friday And uMa.Arbeitstage(5) = False Then
+                                            ElseIf Weekday(DateSerial(prg.jahr, prg.monat, angezeigterTag), FirstDayOfWeek.Sunday) = FirstDayOfWeek.Friday And uMa.Arbeitstage(5) = False Then
                                                 prg.paintDienstplanRec(gr, box("TerminSamstag").BoxFarbe, myrect, False)
                                             Else
 
@@ -752,7 +752,7 @@ Public Class ClassAnzeige
                                     End If
                                     ' Geburtstag eintragen
                                     If uMa.Geburtstag.Month = prg.monat And _
-                                    uMa.Geburtstag.Day = Evtl And uMa.Geburtstag.Year < Today.Year Then
+                                    uMa.Geburtstag.Day = angezeigterTag And uMa.Geburtstag.Year < Today.Year Then
 
                                         ' "Geb." is shown on the birthday only when the birth year
                                         ' is before the current year.
@@ -760,7 +760,7 @@ Public Class ClassAnzeige
                                     End If
 
                                     ' Notiz eintragen
-                                    If uMa.tag(Evtl, prg.monat, 3) <> "" Then
+                                    If uMa.tag(angezeigterTag, prg.monat, 3) <> "" Then
                                         ' A note in field 3 is marked by a 2 mm dark blue triangle
                                         ' in the cell's top-right corner.
                                         ReDim dreieck(2)
@@ -1153,7 +1153,7 @@ Public Class ClassAnzeige
                                 z = 0
                                 j = 0
                                 ifarbe = 0
-                                Evtl = 0
+                                angezeigterTag = 0
 
                                 Dim intWert(50) As Integer
 
@@ -1436,7 +1436,7 @@ Public Class ClassAnzeige
 
                 End If
                 ' Puts back the year from entry, which the planning-year and wrap steps changed.
-                prg.jahr = Diensttag
+                prg.jahr = merkJahr
             Else
 
                 ' The hints for an empty list appear only on screen. Which hint shows depends on
