@@ -20,7 +20,7 @@ Public Class ClassProgramm
 
     'Dienstplaneigenschaften
     Private i1 As Single, i2 As Single, i3 As Single, i4 As Single, i5 As Single
-    Private i6 As Integer, i7 As Integer, i8 As Integer, i9 As Integer, i10 As Integer
+    Private teamwahlWert As Integer, i7 As Integer, i8 As Integer, i9 As Integer, i10 As Integer
     Private s1 As String, s2 As String, s3 As String, s4 As String, s5 As String, s6 As String, s7 As String
     Private s14 As String, s15 As String, s17 As String
     Private b1 As Boolean, b2 As Boolean
@@ -66,10 +66,10 @@ Public Class ClassProgramm
 
     Property Teamwahl() As Integer
         Get
-            Return i6
+            Return teamwahlWert
         End Get
         Set(ByVal TEAMWAHL_INIT As Integer)
-            i6 = TEAMWAHL_INIT
+            teamwahlWert = TEAMWAHL_INIT
         End Set
     End Property
 
