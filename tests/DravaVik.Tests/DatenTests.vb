@@ -168,10 +168,12 @@ Public Class DatenTests
             ModInit.Rechte(2, i) = 1
         Next
         ModInit.Rechte(2, 7) = 0
+        ModInit.Rechte(2, 2) = 0   ' auch ohne Druckrecht
         ModInit.user = 2
         ModInit.prg.setRechte()
         Assert.False(DravaVik.My.MyProject.Forms.FrmMain.ToolStripMenuItemSpeichern.Enabled)
         Assert.False(DravaVik.My.MyProject.Forms.FrmMain.ToolStripButtonSpeichern.Enabled)
+        Assert.False(DravaVik.My.MyProject.Forms.FrmMain.ToolStripButtonSchnelldruck.Enabled)
         ModInit.Rechte(2, 7) = 1
         ModInit.prg.setRechte()
         Assert.True(DravaVik.My.MyProject.Forms.FrmMain.ToolStripMenuItemSpeichern.Enabled)
