@@ -865,7 +865,7 @@ Partial Public Class FrmMain
 #End Region
 
 #Region "Ansicht"
-    Private Sub ToolStripMenuItemAnsicht25_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemAnsicht200.Click
+    Private Sub ToolStripMenuItemAnsicht200_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemAnsicht200.Click
         ' Choosing any fixed zoom turns off page-width mode. InitAnzeige runs after the settings
         ' are stored, so the layout uses the new values.
         My.Settings.Zoom = 2

@@ -603,7 +603,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToolStripMenuItemAnsicht25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemAnsicht200.Click
+    Private Sub ToolStripMenuItemAnsicht200_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemAnsicht200.Click
         My.Settings.Zoom = 2
         ' Choosing a fixed zoom ends page-width mode, and InitAnzeige then rebuilds the view with
         ' the new factor.
