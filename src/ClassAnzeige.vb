@@ -395,11 +395,16 @@ Public Class ClassAnzeige
                         Else
                             angezeigterTag = angezeigterTag + 1
                             ' Crossing the month end leaves prg.monat raised after the header
-                            ' loop. Each employee row sets it back to wochendruckMonat before
-                            ' drawing its own week.
+                            ' loop, and after December prg.jahr too. Each employee row sets them
+                            ' back to wochendruckMonat and its year before drawing its own week.
                             If angezeigterTag > DateTime.DaysInMonth(prg.jahr, prg.monat) Then
                                 prg.monat += 1
                                 angezeigterTag = 1
+                                ' December runs on into January of the next year.
+                                If prg.monat > 12 Then
+                                    prg.monat = 1
+                                    prg.jahr += 1
+                                End If
                             End If
 
                         End If
@@ -614,6 +619,8 @@ Public Class ClassAnzeige
                                     mTagEnde = prg.wochendruckTag + 6
                                     angezeigterTag = mTagStart - 1
                                     prg.monat = prg.wochendruckMonat
+                                    ' The year as the planning-year shift at the start set it.
+                                    prg.jahr = merkJahr + If(prg.monat < prg.monatStart, 1, 0)
                                 End If
 
 
@@ -625,6 +632,10 @@ Public Class ClassAnzeige
                                         If angezeigterTag > System.DateTime.DaysInMonth(prg.jahr, prg.monat) Then
                                             prg.monat += 1
                                             angezeigterTag = 1
+                                            If prg.monat > 12 Then
+                                                prg.monat = 1
+                                                prg.jahr += 1
+                                            End If
                                         End If
                                     End If
 

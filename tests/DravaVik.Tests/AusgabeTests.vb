@@ -104,6 +104,16 @@ Public Class AusgabeTests
         ModInit.maSel = ModInit.ma("Anna")
         frm.PrintDocumentDienstplan.Print()
         Assert.Same(ModInit.ma("Ben"), ModInit.maSel)
+        ' Woche 53 von 2026 läuft vom 28.12. in den Januar 2027 weiter.
+        ModInit.prg.jahr = 2026
+        frm.RadioButtonTeam.Checked = True
+        frm.RadioButtonWoche.Checked = True
+        frm.NumericUpDownBis.Value = 53
+        frm.NumericUpDownVon.Value = 53
+        Dim woche As New Printing.PreviewPrintController
+        frm.PrintDocumentDienstplan.PrintController = woche
+        Assert.Empty(Meldungen(Sub() Aufruf(frm, "ButtonDrucken_Click")))
+        Assert.Single(woche.GetPreviewPageInfo())
     End Sub
 
     Private Shared Function MailFormular(anhang As String) As FormMail

@@ -47,4 +47,14 @@ Public Module Programm
     End Sub
 
     Public ReadOnly Bestaetigen As Action(Of Form) = Sub(dialog) dialog.AcceptButton.PerformClick()
+
+    ' Wie MitDialog mit Bestaetigen; gibt die Texte der Meldungen zurück, etwa einen Fehler beim Bildaufbau.
+    Public Function Meldungen(handler As Action) As List(Of String)
+        Dim texte As New List(Of String)
+        MitDialog(Sub(dialog)
+                      If TypeOf dialog Is FrmMsg Then texte.Add(CType(dialog, FrmMsg).Label1.Text)
+                      Bestaetigen(dialog)
+                  End Sub, handler)
+        Return texte
+    End Function
 End Module
