@@ -1491,8 +1491,10 @@ Public Class ClassAnzeige
 
 
         Catch ex As Exception
-            ' Drawing stops at the failing step and the message is shown. The restore of prg.jahr
-            ' and prg.monat at the end of the Try block is skipped in that case.
+            ' Drawing stops at the failing step and the message is shown. The year from entry is
+            ' put back, so the next paint does not shift it again; the restore of prg.monat at the
+            ' end of the Try block is skipped in that case.
+            prg.jahr = merkJahr
             sf.MSG("Fehlermeldung", "Fehler beim Bildaufbau!" & vbCrLf & ex.Message, ClassSFTool.MyMessageBox.Ok)
 
         End Try
@@ -2232,6 +2234,8 @@ Public Class ClassAnzeige
 
 
         Catch ex As Exception
+            ' The year from entry is put back, as at the end of the Try block.
+            prg.jahr = myjahr
             sf.MSG("Fehlermeldung", "Fehler beim Bildaufbau!" & vbCrLf & ex.Message, ClassSFTool.MyMessageBox.Ok)
 
         End Try
