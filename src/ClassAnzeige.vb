@@ -1320,10 +1320,9 @@ Public Class ClassAnzeige
                             End If
 
 
-                            ' Field 1 must hold a number. CDbl throws on empty or non-numeric
-                            ' text, and the Catch at the end reports the error and stops drawing.
-                            ' A value of 0 is left blank.
-                            If Not (CDbl(punkteWert(z).tag(y, prg.monat, 1)) = 0) Then
+                            ' Val reads the number in field 1 as the statistics do; empty text
+                            ' counts as 0. A value of 0 is left blank.
+                            If Not (Val(punkteWert(z).tag(y, prg.monat, 1)) = 0) Then
                                 gr.DrawString(punkteWert(z).tag(y, prg.monat, 1), myfont2, Brushes.Black, myrect.X + myrect.Width / 2, myrect.Y + myrect.Height / 2, mystrformat)
 
                             End If

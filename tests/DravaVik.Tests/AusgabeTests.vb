@@ -56,6 +56,14 @@ Public Class AusgabeTests
             Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, bild.RawFormat.Guid)
             Assert.Equal(New Size(1748, 744), bild.Size)
         End Using
+        ' Die Punkteansicht liest ein leeres Punktefeld als 0.
+        ModInit.prg.Anzeige = ClassProgramm.MyAnzeige.Punkte
+        ModInit.prg.monat = 1
+        ModInit.punkteWert(1).tag(3, 1, 1) = ""
+        IO.File.Delete(datei)
+        Assert.Empty(Meldungen(Sub() Aufruf(frm, "ExportAlsBilddateiToolStripMenuItem_Click")))
+        ModInit.punkteWert(1).tag(3, 1, 1) = "0"
+        ModInit.prg.Anzeige = ClassProgramm.MyAnzeige.Dienstplan
     End Sub
 
     <Fact>
