@@ -53,7 +53,7 @@ Public Class ClassAnzeige
             ' A stored zoom of 0 is replaced before the page-width override and the lower limit
             ' below.
             If My.Settings.Zoom = 0 Then
-                My.Settings.Zoom = 100
+                My.Settings.Zoom = 1
             End If
 
 
