@@ -160,13 +160,16 @@ Public Class FrmSicherheit
                 counter = counter + 1
             Loop
             benutzer(counter, 0) = TextName.Text
+            ' Clearing the list can clear the selection and with it the name box, so the new
+            ' name is selected from the array.
+            index = counter
             counter = 0
             ListBox1.Items.Clear()
             Do While Not benutzer(counter, 0) = ""
                 ListBox1.Items.Add(benutzer(counter, 0))
                 counter = counter + 1
             Loop
-            ListBox1.SelectedItem = TextName.Text
+            ListBox1.SelectedItem = benutzer(index, 0)
         Else
             TextName.Text = ListBox1.SelectedItem
             sf.MSG("Achtung", "Der Benutzername existiert schon!", MyMessageBox.Ok)
