@@ -958,6 +958,7 @@ Public Class FrmDruck
         merkJahr = prg.jahr
         merkAnzeige = prg.Anzeige
         merkTeam = teamSel
+        merke_team = prg.Teamwahl
 
         ComboBox1.Items.Clear()
         For Each ta In teams.Values
